@@ -1,0 +1,40 @@
+Namespace RankTracker
+Public Class frmproxy
+
+    Private Sub ProxyOkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProxyOkButton.Click
+        Me.Visible = False
+        Form1.Enabled = True
+
+        Dim addedCount As Integer
+        Dim proxy As String
+        Dim lastLine As Integer = ProxyTextBox.Lines.Count - 1
+        addedCount = 0
+
+        ' An empty box leaves the count label unchanged.
+        If lastLine >= 0 Then
+            For i As Integer = 0 To lastLine
+                proxy = ProxyTextBox.Lines(i).ToString
+                Dim proxyString As Integer = proxy.IndexOf(":")
+
+                If Not proxyString = -1 Then
+
+                    ' Split at the first colon, so "host:" adds an empty port and later colons
+                    ' stay in the port. Both lists grow together, keeping them index-aligned.
+                    Form1.proxyserver.Add(proxy.Substring(0, proxyString))
+                    Form1.proxyport.Add(proxy.Substring(proxyString + 1, proxy.Length - proxyString - 1))
+                    addedCount += 1
+
+                End If
+            Next
+
+            Form1.Label6.Text = addedCount.ToString & " proxy added"
+        End If
+        Form1.BringToFront()
+
+    End Sub
+
+    Private Sub frmproxy_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+    End Sub
+End Class
+End Namespace

@@ -1,0 +1,949 @@
+Imports System.IO
+
+Namespace WindowsApplication1
+Public Class frmmain
+    ''' <summary>
+    ''' Request timeout in milliseconds, set to 100000 (100 seconds) when the form loads. Only the
+    ''' Google and Bing searches apply it, and only when they go through a proxy.
+    ''' </summary>
+    Dim requesttimeout As Integer
+    ''' <summary>
+    ''' proxyserver and proxyport are parallel lists: the host at one index pairs with the port at
+    ''' the same index. When proxyserver is empty, every search connects directly.
+    ''' </summary>
+    Public proxyserver As New ArrayList
+    Public proxyport As New ArrayList
+    ''' <summary>
+    ''' Queue of the profile's keywords, in the same order as the grid rows. Each timer tick checks
+    ''' the keyword at index 0 and then removes it.
+    ''' </summary>
+    Dim keywords As New ArrayList
+
+    ''' <summary>
+    ''' Grid row that receives the current tick's results. It is reset to 0 on Start and incremented
+    ''' once per tick, so it stays in step with the keywords queue only while both keep the same
+    ''' order.
+    ''' </summary>
+    Dim keywordnumber As Integer
+    ''' <summary>
+    ''' Set to True by Stop. The retry loops in the three search functions test it to give up
+    ''' instead of retrying a failed download forever.
+    ''' </summary>
+    Dim scancompleted As Boolean
+    ''' <summary>
+    ''' Lower and upper bounds, in milliseconds, for the random interval between timer ticks.
+    ''' </summary>
+    Dim delay As Integer
+    Dim maxdelay As Integer
+    ''' <summary>
+    ''' Text identifying the tracked site, read from the profile's first line. It gets the same
+    ''' trailing-slash normalisation that each search result gets before the two are compared.
+    ''' </summary>
+    Dim searchkeyword As String
+    ''' <summary>
+    ''' Search domain read from the profile's second line. It is used as the start of the Google
+    ''' search URL.
+    ''' </summary>
+    Dim google As String
+    ''' <summary>
+    ''' Language code read from the profile's third line. It is sent as the hl query parameter.
+    ''' </summary>
+    Dim language As String
+
+    ''' <summary>
+    ''' True compares each result to searchkeyword as a whole string. False accepts any result that
+    ''' contains searchkeyword.
+    ''' </summary>
+    Dim exactmatch As Boolean
+
+    ''' <summary>
+    ''' Random.Next includes Min and excludes Max, so GetRandom(1000, 2000) returns a value from
+    ''' 1000 to 1999. A new generator is seeded from the clock on every call.
+    ''' </summary>
+    Public Function GetRandom(ByVal Min As Integer, ByVal Max As Integer) As Integer
+        Dim Generator As System.Random = New System.Random()
+        Return Generator.Next(Min, Max)
+    End Function
+
+    ''' <summary>
+    ''' Downloads one results page for the keyword and cuts out the quoted value after each "&lt;h3"
+    ''' tag. It makes each value an absolute link and keeps those that pass the filter below. The
+    ''' result is an ArrayList returned as Object, and the timer tick reads it by index.
+    ''' </summary>
+    Public Function GoogleSearchAdvanced(ByVal whattosearchfor)
+        Dim downloadstring As String
+        Dim host As String
+        Dim basehost As String
+
+        Dim done As Boolean
+        Dim searchoptions As String = ""
+        Dim parsedresults As New ArrayList()
+
+        Dim connected As Boolean
+
+        Dim proxies As Integer
+        Dim randomproxy As Integer
+
+
+        ' searchoptions is always empty here, so the URL ends with the hl parameter. The keyword
+        ' is joined into the query string without any encoding step.
+        Dim googleurl As String = google & ".com/search?q=" & whattosearchfor & "&num=100&hl=" & language & "" & searchoptions & ""
+
+        connected = False
+        ' Any exception is swallowed and the download is tried again at once, with a freshly
+        ' chosen proxy. The only way out besides success is scancompleted being True, which
+        ' returns a list holding one empty string.
+        Do
+            Try
+                proxies = proxyserver.Count
+                ' Rnd() is in [0, 1), so the product floors to an index from 0 to Count - 1. For
+                ' example, with 3 proxies and Rnd() = 0.7, the index is Floor(2.1) = 2. With no
+                ' proxies, the index is 0 and goes unused.
+                randomproxy = Math.Floor(Rnd() * proxies)
+                If proxies <> 0 Then
+
+                    Dim request As System.Net.WebRequest = System.Net.WebRequest.Create(googleurl)
+                    Dim p As New System.Net.WebProxy(proxyserver.Item(randomproxy).ToString, Convert.ToInt32(proxyport.Item(randomproxy)))
+
+
+                    ' The direct branch below never sets a timeout, so it keeps the WebRequest
+                    ' default.
+                    request.Timeout = requesttimeout
+
+                    request.Proxy = p
+
+                    Dim response As System.Net.WebResponse = request.GetResponse()
+                    Dim responsestream As IO.Stream = response.GetResponseStream()
+                    Dim myreader As New StreamReader(responsestream)
+                    downloadstring = myreader.ReadToEnd
+                    ' ResponseUri is the address after any redirect, so relative links are
+                    ' resolved against the host that actually answered. host has no trailing slash
+                    ' and is used for paths starting with "/". basehost has one and is used for
+                    ' bare relative links.
+                    host = "http://" & response.ResponseUri.Host.ToString
+                    basehost = "http://" & response.ResponseUri.Host.ToString() & "/"
+
+                Else
+                    Dim request As System.Net.WebRequest = System.Net.WebRequest.Create(googleurl)
+                    Dim response As System.Net.WebResponse = request.GetResponse()
+                    Dim responsestream As IO.Stream = response.GetResponseStream()
+                    Dim myreader As New StreamReader(responsestream)
+                    downloadstring = myreader.ReadToEnd
+                    host = "http://" & response.ResponseUri.Host.ToString
+                    basehost = "http://" & response.ResponseUri.Host.ToString() & "/"
+
+                End If
+                connected = True
+            Catch
+
+                If scancompleted = True Then
+                    Dim x As ArrayList = New ArrayList()
+                    x.Add(String.Empty)
+                    Return x
+                End If
+
+
+            End Try
+        Loop Until connected = True
+
+
+        Dim result As New ArrayList
+        ' Removes the bold ellipsis markup before scanning, so it cannot appear inside an
+        ' extracted value.
+        downloadstring = downloadstring.Replace("<b>...</b>", String.Empty)
+        done = False
+        ' Each pass finds the next "<h3", skips 8 characters past its start, and takes the text up
+        ' to the next double quote as one link. For example, with "<h3" at index 100, the cut
+        ' starts at 108. If the next quote is 20 characters further on, the link is those 20
+        ' characters.
+        Do Until done = True
+            Dim h4 As Integer = downloadstring.IndexOf("<h3") + 8
+            Dim titlestringcut As String = downloadstring.Substring(h4, downloadstring.Length - h4)
+            downloadstring = titlestringcut
+
+            Dim titlestringmargin As Integer = titlestringcut.IndexOf(ControlChars.Quote)
+            titlestringcut = titlestringcut.Substring(0, titlestringmargin)
+            ' The remaining page now starts at that closing quote, so the next IndexOf finds a
+            ' later "<h3".
+            downloadstring = downloadstring.Substring(titlestringmargin, downloadstring.Length - titlestringmargin)
+
+            If Microsoft.VisualBasic.Left(titlestringcut, 1) <> "?" Then
+                If Microsoft.VisualBasic.Left(titlestringcut, 1) = "/" Then
+                    titlestringcut = host & titlestringcut
+                ElseIf StrComp(Microsoft.VisualBasic.Left(titlestringcut, 7), "http://", 1) <> 0 Then
+                    If StrComp(Microsoft.VisualBasic.Left(titlestringcut, 3), "www", 1) = 0 Then
+                        titlestringcut = "http://" & titlestringcut
+                    Else
+                        titlestringcut = basehost & titlestringcut
+                    End If
+                End If
+
+                result.Add(titlestringcut)
+            End If
+
+            ' Parsing ends when no further "<h3" remains after the current position.
+            If downloadstring.IndexOf("<h3") = -1 Then
+                done = True
+            End If
+
+        Loop
+
+        Dim x1 As Integer
+        ' Keeps only links that contain "/intl/" and contain neither "/groups?" nor "/search?".
+        ' VB's And evaluates every IndexOf call.
+        For x1 = 0 To result.Count - 1
+            Dim parse As String = result.Item(x1).ToString
+            If parse.IndexOf("/groups?") = -1 And parse.IndexOf("/search?") = -1 And parse.IndexOf("/intl/") <> -1 Then
+                Dim stripposition As Integer
+                stripposition = parse.IndexOf("<")
+                If stripposition <> -1 Then
+                    parse = Microsoft.VisualBasic.Left(parse, stripposition - 1)
+                End If
+                parsedresults.Add(parse)
+            End If
+        Next
+
+        Return parsedresults
+
+    End Function
+
+    ''' <summary>
+    ''' Downloads up to 100 results for the keyword and cuts out the quoted value after each
+    ''' "&lt;h3&gt;&lt;a". It applies the same retry, proxy choice and cancel rule as the Google
+    ''' search, then filters the links.
+    ''' </summary>
+    Public Function YahooSearch(ByVal whattosearchfor)
+        Dim baseurl As String = "http://search.yahoo.com/search?p=" & whattosearchfor & "&n=100"
+        Dim downloadstring As String
+
+        Dim results As New ArrayList
+        Dim done As Boolean
+        Dim result As New ArrayList
+
+        Dim connected As Boolean
+
+        ' One WebClient is reused across retries. Its Proxy is replaced on each proxied attempt,
+        ' and requesttimeout is not applied to it.
+        Dim client As New System.Net.WebClient
+
+        connected = False
+        Do
+            Try
+
+                Dim proxies As Integer
+                Dim randomproxy As Integer
+
+                proxies = proxyserver.Count
+                randomproxy = Math.Floor(Rnd() * proxies)
+
+                If proxies <> 0 Then
+                    Dim p As New System.Net.WebProxy(proxyserver.Item(randomproxy).ToString, Convert.ToInt32(proxyport.Item(randomproxy)))
+                    client.Proxy = p
+                    downloadstring = client.DownloadString(baseurl)
+                Else
+                    downloadstring = client.DownloadString(baseurl)
+                End If
+                connected = True
+
+            Catch
+                If scancompleted = True Then
+                    Dim x As ArrayList = New ArrayList()
+                    x.Add(String.Empty)
+                    Return x
+                End If
+
+            End Try
+        Loop Until connected = True
+
+        done = False
+        Do Until done = True
+            ' 6 is the length of "<h3><a", so the cut starts right after that text. The value then
+            ' runs up to the next double quote.
+            Dim h2 As Integer = downloadstring.IndexOf("<h3><a") + 6
+            Dim titlestringcut As String = downloadstring.Substring(h2, downloadstring.Length - h2)
+            downloadstring = titlestringcut
+
+            Dim titlestringmargin As Integer = titlestringcut.IndexOf(ControlChars.Quote)
+            titlestringcut = titlestringcut.Substring(0, titlestringmargin)
+            downloadstring = downloadstring.Substring(titlestringmargin, downloadstring.Length - titlestringmargin)
+
+            If Microsoft.VisualBasic.Left(titlestringcut, 1) <> "?" Then
+                If StrComp(Microsoft.VisualBasic.Left(titlestringcut, 7), "http://", 1) <> 0 Then
+                    If StrComp(Microsoft.VisualBasic.Left(titlestringcut, 3), "www", 1) = 0 Then
+                        titlestringcut = "http://" & titlestringcut
+                    End If
+                End If
+                result.Add(titlestringcut)
+            End If
+
+            If downloadstring.IndexOf("<h3") = -1 Then
+                done = True
+            End If
+
+        Loop
+
+        Dim x1 As Integer
+        For x1 = 0 To result.Count - 1
+            Dim parse As String = result.Item(x1).ToString
+
+            ' Keeps only links that contain "/intl/" and contain none of "/search?", "/p?" or
+            ' "dir.yahoo.".
+            If parse.IndexOf("/search?") = -1 And parse.IndexOf("/p?") = -1 And parse.IndexOf("dir.yahoo.") = -1 And parse.IndexOf("/intl/") <> -1 Then
+                results.Add(result.Item(x1).ToString)
+            End If
+        Next
+        Return results
+
+    End Function
+
+    ''' <summary>
+    ''' Bing version of the same download, retry and extract sequence. It starts at the first result
+    ''' and resolves relative links against the host that answered.
+    ''' </summary>
+    Public Function BingSearch(ByVal whattosearchfor)
+        Dim baseurl As String = "http://www.bing.com/search?q=" & whattosearchfor & "&first=1"
+        Dim downloadstring As String
+        Dim responsehost As String
+        Dim host As String
+
+        Dim result As New ArrayList
+        Dim done As Boolean
+        Dim results As New ArrayList
+
+        Dim connected As Boolean
+
+        connected = False
+        Do
+            Try
+                Dim proxies As Integer
+                Dim randomproxy As Integer
+
+                proxies = proxyserver.Count
+                randomproxy = Math.Floor(Rnd() * proxies)
+
+
+                If proxies <> 0 Then
+
+                    ' Like the Google search, only the proxied branch sets requesttimeout; the
+                    ' direct branch keeps the default.
+                    Dim request As System.Net.WebRequest = System.Net.WebRequest.Create(baseurl)
+                    Dim p As New System.Net.WebProxy(proxyserver.Item(randomproxy).ToString, Convert.ToInt32(proxyport.Item(randomproxy)))
+
+
+                    request.Timeout = requesttimeout
+
+                    request.Proxy = p
+
+                    Dim response As System.Net.WebResponse = request.GetResponse()
+                    Dim responsestream As IO.Stream = response.GetResponseStream()
+                    Dim myreader As New StreamReader(responsestream)
+                    downloadstring = myreader.ReadToEnd
+                    host = "http://" & response.ResponseUri.Host.ToString
+                    responsehost = "http://" & response.ResponseUri.Host.ToString() & "/"
+                Else
+                    Dim request As System.Net.WebRequest = System.Net.WebRequest.Create(baseurl)
+                    Dim response As System.Net.WebResponse = request.GetResponse()
+                    Dim responsestream As IO.Stream = response.GetResponseStream()
+                    Dim myreader As New StreamReader(responsestream)
+                    downloadstring = myreader.ReadToEnd
+                    host = "http://" & response.ResponseUri.Host.ToString
+                    responsehost = "http://" & response.ResponseUri.Host.ToString() & "/"
+                End If
+
+                connected = True
+
+            Catch
+                If scancompleted = True Then
+                    Dim x As ArrayList = New ArrayList()
+                    x.Add(String.Empty)
+                    Return x
+                End If
+
+            End Try
+
+        Loop Until connected = True
+
+        done = False
+
+        Do Until done = True
+
+            ' Same offset of 8 past "<h3" as the Google parser. It relies on the same
+            ' quote-to-quote slicing, and downloadstring is advanced past each value.
+            Dim h3 As Integer = downloadstring.IndexOf("<h3") + 8
+            Dim titlestringcut As String = downloadstring.Substring(h3, downloadstring.Length - h3)
+            downloadstring = titlestringcut
+
+            Dim titlestringmargin As Integer = titlestringcut.IndexOf(ControlChars.Quote)
+            titlestringcut = titlestringcut.Substring(0, titlestringmargin)
+            downloadstring = downloadstring.Substring(titlestringmargin, downloadstring.Length - titlestringmargin)
+            ' Same resolution rules as the Google parser. responsehost plays the role that
+            ' basehost plays there.
+            If Microsoft.VisualBasic.Left(titlestringcut, 1) <> "?" Then
+                If Microsoft.VisualBasic.Left(titlestringcut, 1) = "/" Then
+                    titlestringcut = host & titlestringcut
+                ElseIf StrComp(Microsoft.VisualBasic.Left(titlestringcut, 7), "http://", 1) <> 0 Then
+                    If StrComp(Microsoft.VisualBasic.Left(titlestringcut, 3), "www", 1) = 0 Then
+                        titlestringcut = "http://" & titlestringcut
+                    Else
+                        titlestringcut = responsehost & titlestringcut
+                    End If
+                End If
+
+                result.Add(titlestringcut)
+            End If
+
+            If downloadstring.IndexOf("<h3") = -1 Then
+                done = True
+            End If
+
+        Loop
+        Dim x1 As Integer
+        For x1 = 0 To result.Count - 1
+            Dim parse As String = result.Item(x1).ToString
+            ' Keeps only links that contain "/intl/" and contain none of "dir.bing", "go.bing",
+            ' "/search?" or "/news?".
+            If parse.IndexOf("dir.bing") = -1 And parse.IndexOf("go.bing") = -1 And parse.IndexOf("/search?") = -1 And parse.IndexOf("/news?") = -1 And parse.IndexOf("/intl/") <> -1 Then
+                results.Add(result.Item(x1).ToString)
+
+            End If
+        Next
+
+
+        Return results
+    End Function
+
+
+    ''' <summary>
+    ''' Lists every .dat file in the profiles folder under the application directory. Each name is
+    ''' shown without its last four characters, so "shop.dat" appears as "shop". GetFiles throws if
+    ''' that folder does not exist.
+    ''' </summary>
+    Private Sub frmmain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim sDir As String
+        sDir = My.Application.Info.DirectoryPath & "\profiles"
+
+        Dim di As New IO.DirectoryInfo(sDir)
+
+        Dim dlength As String = sDir.Length
+
+        Dim aryFi As IO.FileInfo() = di.GetFiles("*.dat")
+        Dim fi As IO.FileInfo
+        For Each fi In aryFi
+            Dim profile As String
+            profile = fi.ToString
+            profile = Microsoft.VisualBasic.Left(profile, profile.Length - 4)
+            cbprofile.Items.Add(profile)
+        Next
+        ' 100000 ms is 100 seconds per proxied Google or Bing request.
+        requesttimeout = 100000
+
+    End Sub
+
+    ''' <summary>
+    ''' Disables this form while the proxy form is visible, so no scan or profile change can start
+    ''' meanwhile.
+    ''' </summary>
+    Private Sub btnproxy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnproxy.Click
+        proxyform.Visible = True
+        Me.Enabled = False
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern as the proxy button: the create form is shown and this form is disabled behind
+    ''' it.
+    ''' </summary>
+    Private Sub btncreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncreate.Click
+        createprofile.Visible = True
+        Me.Enabled = False
+
+    End Sub
+
+    Private Sub btndeleteprofile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btndeleteprofile.Click
+        ' An empty combo text means no profile is chosen.
+        If cbprofile.Text = String.Empty Then
+            MsgBox("You have not currently selected a profile to delete", MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        Try
+            Dim filepathstring As String = My.Application.Info.DirectoryPath & "\profiles\" & cbprofile.Text & ".dat"
+            ' If the file is already gone, nothing is changed and no message is shown. Only an
+            ' exception produces the error box.
+            If File.Exists(filepathstring) Then
+                File.Delete(filepathstring)
+
+                ' Rebuilds the combo list from the folder the same way the Load handler does, so
+                ' the deleted name disappears.
+                cbprofile.Items.Clear()
+
+                Dim sDir As String
+                sDir = My.Application.Info.DirectoryPath & "\profiles"
+
+                Dim di As New IO.DirectoryInfo(sDir)
+
+                Dim dlength As String = sDir.Length
+
+                Dim aryFi As IO.FileInfo() = di.GetFiles("*.dat")
+                Dim fi As IO.FileInfo
+                For Each fi In aryFi
+                    Dim profile As String
+                    profile = fi.ToString
+                    profile = Microsoft.VisualBasic.Left(profile, profile.Length - 4)
+                    cbprofile.Items.Add(profile)
+                Next
+
+            End If
+        Catch ex As Exception
+            MsgBox("Could not delete the profile due to an Error", MsgBoxStyle.OkOnly)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The button's text decides its action. With "Start", it checks that a profile is chosen, sets
+    ''' the delay range, resets the row counter and cancel flag, and starts the timer. With any
+    ''' other text, it sets the cancel flag and stops the timer.
+    ''' </summary>
+    Private Sub btnstartcheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnstartcheck.Click
+        If btnstartcheck.Text = "Start" Then
+            If cbprofile.Text = String.Empty Then
+                MsgBox("You have not currently selected a profile to run", MsgBoxStyle.OkOnly)
+                Exit Sub
+            End If
+
+            ' The text boxes hold seconds and are converted to milliseconds. With the defaults of
+            ' 10 and 40, each interval falls between 10000 and 39999 ms. Convert.ToInt32 throws on
+            ' text that is not a whole number.
+            If chkhumanemulation.Checked = True Then
+                maxdelay = Convert.ToInt32(txtmax.Text) * 1000
+                delay = Convert.ToInt32(txtmin.Text) * 1000
+            Else
+                ' Without emulation, ticks come 1000 to 1999 ms apart.
+                maxdelay = 2000
+                delay = 1000
+
+            End If
+
+
+            ToolStripStatusLabel1.Text = "Checking Rankings"
+            btnstartcheck.Text = "Stop"
+            keywordnumber = 0
+            scancompleted = False
+            ' The first tick waits for the timer's current Interval. Every later interval is drawn
+            ' at random at the end of each tick.
+            tmrsearches.Start()
+        Else
+            scancompleted = True
+            tmrsearches.Stop()
+        End If
+    End Sub
+
+
+    ''' <summary>
+    ''' Handles one keyword per tick, on the UI thread, so the form is busy until all three
+    ''' downloads return. For each engine, it takes the 1-based position of the first result that
+    ''' matches searchkeyword, or 0 for no match. It writes that to the Current cell, updates the
+    ''' best cell, removes the keyword from the queue and picks the next interval.
+    ''' </summary>
+    Private Sub tmrsearches_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrsearches.Tick
+
+        Dim googleresults As New ArrayList
+        Dim yahooresults As New ArrayList
+        Dim bingresults As New ArrayList
+
+        Dim resultcount As String
+        Dim resultcount2 As String
+        Dim resultcount3 As String
+        Dim currentkeyword As String
+
+        Dim g As Integer
+        Dim y As Integer
+        Dim b As Integer
+
+        g = 0
+        y = 0
+        b = 0
+
+        ' The head of the queue belongs to grid row keywordnumber, because both advance together
+        ' once per tick.
+        currentkeyword = keywords.Item(0).ToString
+
+
+        googleresults = GoogleSearchAdvanced(currentkeyword)
+        yahooresults = YahooSearch(currentkeyword)
+        bingresults = BingSearch(currentkeyword)
+        ToolStripStatusLabel1.Text = "Working on keyword: " & currentkeyword
+
+        Dim i As Integer
+
+        ' Normalises each result with the same rule used on searchkeyword at load time. A "/" is
+        ' added unless the value already ends in "/", ".bmp", ".html", ".htm" or ".php", or
+        ' contains "/p?" or "dir.". So a result ending "page" becomes "page/", while one ending
+        ' ".htm" is left alone.
+        For i = 0 To googleresults.Count - 1
+            resultcount = googleresults.Item(i).ToString
+            If Microsoft.VisualBasic.Right(resultcount, 1) <> "/" And resultcount.IndexOf("/p?") = -1 And resultcount.IndexOf("dir.") = -1 And Microsoft.VisualBasic.Right(resultcount, 4) <> ".bmp" And Microsoft.VisualBasic.Right(resultcount, 5) <> ".html" And Microsoft.VisualBasic.Right(resultcount, 4) <> ".htm" And Microsoft.VisualBasic.Right(resultcount, 4) <> ".php" Then
+                resultcount = resultcount & "/"
+
+            End If
+
+            ' An exact comparison uses case-sensitive string equality. A fuzzy one uses a
+            ' substring search. The first match wins, so index 0 is reported as rank 1.
+            If exactmatch = True Then
+                If resultcount = searchkeyword Then
+                    g = i + 1
+                    Exit For
+                End If
+            Else
+                If resultcount.IndexOf(searchkeyword) <> -1 Then
+                    g = i + 1
+                    Exit For
+                End If
+            End If
+
+
+        Next
+
+
+        ' Cell 1 holds this scan's Google position and cell 3 the best position kept so far.
+        DataGridView1.Rows(keywordnumber).Cells(1).Value = g
+        ' And binds tighter than Or, so this reads (g <> 0 And g < best) Or best = 0. For example,
+        ' best 5 and g 3 gives 3, and best 5 and g 0 keeps 5. A best of 0 takes g whatever it is,
+        ' including 0.
+        If g <> 0 And g < CInt(DataGridView1.Rows(keywordnumber).Cells(3).Value) Or CInt(DataGridView1.Rows(keywordnumber).Cells(3).Value) = 0 Then
+            DataGridView1.Rows(keywordnumber).Cells(3).Value = g
+        End If
+
+
+        For i = 0 To yahooresults.Count - 1
+            resultcount2 = yahooresults.Item(i).ToString
+            If Microsoft.VisualBasic.Right(resultcount2, 1) <> "/" And resultcount2.IndexOf("/p?") = -1 And resultcount2.IndexOf("dir.") = -1 And Microsoft.VisualBasic.Right(resultcount2, 4) <> ".bmp" And Microsoft.VisualBasic.Right(resultcount2, 5) <> ".html" And Microsoft.VisualBasic.Right(resultcount2, 4) <> ".htm" And Microsoft.VisualBasic.Right(resultcount2, 4) <> ".php" Then
+                resultcount2 = resultcount2 & "/"
+
+            End If
+
+            If exactmatch = True Then
+                If resultcount2 = searchkeyword Then
+                    y = i + 1
+                    Exit For
+                End If
+            Else
+                If resultcount2.IndexOf(searchkeyword) <> -1 Then
+                    y = i + 1
+                    Exit For
+                End If
+            End If
+        Next
+        ' Yahoo's current and best positions go in cells 4 and 6, updated with the same rule as
+        ' Google's.
+        DataGridView1.Rows(keywordnumber).Cells(4).Value = y
+        If y <> 0 And y < CInt(DataGridView1.Rows(keywordnumber).Cells(6).Value) Or CInt(DataGridView1.Rows(keywordnumber).Cells(6).Value) = 0 Then
+            DataGridView1.Rows(keywordnumber).Cells(6).Value = y
+        End If
+
+
+        For i = 0 To bingresults.Count - 1
+            resultcount3 = bingresults.Item(i).ToString
+            If Microsoft.VisualBasic.Right(resultcount3, 1) <> "/" And resultcount3.IndexOf("/p?") = -1 And resultcount3.IndexOf("dir.") = -1 And Microsoft.VisualBasic.Right(resultcount3, 4) <> ".bmp" And Microsoft.VisualBasic.Right(resultcount3, 5) <> ".html" And Microsoft.VisualBasic.Right(resultcount3, 4) <> ".htm" And Microsoft.VisualBasic.Right(resultcount3, 4) <> ".php" Then
+                resultcount3 = resultcount3 & "/"
+
+            End If
+
+            If exactmatch = True Then
+                If resultcount3 = searchkeyword Then
+                    b = i + 1
+                    Exit For
+                End If
+            Else
+                If resultcount3.IndexOf(searchkeyword) <> -1 Then
+                    b = i + 1
+                    Exit For
+                End If
+            End If
+        Next
+        ' Bing's current and best positions go in cells 7 and 9, updated with the same rule.
+        DataGridView1.Rows(keywordnumber).Cells(7).Value = b
+        If b <> 0 And b < CInt(DataGridView1.Rows(keywordnumber).Cells(9).Value) Or CInt(DataGridView1.Rows(keywordnumber).Cells(9).Value) = 0 Then
+            DataGridView1.Rows(keywordnumber).Cells(9).Value = b
+        End If
+
+        ' Removing the head makes the next keyword index 0 for the following tick. The new
+        ' Interval takes effect from the next tick.
+        keywords.RemoveAt(0)
+        tmrsearches.Interval = GetRandom(delay, maxdelay)
+
+        keywordnumber += 1
+        ToolStripStatusLabel1.Text = "Entering new values in grid"
+
+
+        ' Ends the run when the queue is empty or Stop was pressed. It re-enables saving and
+        ' restores the button text to "Start".
+        If keywords.Count = 0 Or scancompleted = True Then
+            btnsave.Enabled = True
+            btnstartcheck.Text = "Start"
+            ToolStripStatusLabel1.Text = "Scan Completed"
+            tmrsearches.Stop()
+
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Rewrites the profile file. The first four lines are the site text, search domain, language
+    ''' code and match mode. Each grid row then adds seven lines: keyword, then current and best for
+    ''' Google (cells 1, 3), Yahoo (cells 4, 6) and Bing (cells 7, 9). The loader reads each current
+    ''' value into the Prev column, so this scan's positions become the next load's previous ones.
+    ''' </summary>
+    Private Sub btnsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsave.Click
+        Try
+            Dim filepathstring As String = My.Application.Info.DirectoryPath & "\profiles\" & cbprofile.Text & ".dat"
+            ' File.Delete does not throw when the file is missing, so a first save of a new name
+            ' still proceeds.
+            File.Delete(filepathstring)
+
+            Dim saveFile As New StreamWriter(filepathstring)
+
+            Dim rowcount As Integer
+
+            ' searchkeyword is written with any "/" added at load time. Reloading leaves it
+            ' unchanged, because it already ends in "/".
+            saveFile.WriteLine(searchkeyword)
+            saveFile.WriteLine(google)
+            saveFile.WriteLine(language)
+            If exactmatch = False Then
+                saveFile.WriteLine("fuzzy match")
+            Else
+                saveFile.WriteLine("exact match")
+            End If
+
+            ' RowCount - 2 stops before the grid's last row, the blank row the grid keeps for new
+            ' entries.
+            For rowcount = 0 To DataGridView1.RowCount - 2
+                saveFile.WriteLine(DataGridView1.Rows(rowcount).Cells(0).Value)
+                saveFile.WriteLine(DataGridView1.Rows(rowcount).Cells(1).Value)
+                saveFile.WriteLine(DataGridView1.Rows(rowcount).Cells(3).Value)
+                saveFile.WriteLine(DataGridView1.Rows(rowcount).Cells(4).Value)
+                saveFile.WriteLine(DataGridView1.Rows(rowcount).Cells(6).Value)
+                saveFile.WriteLine(DataGridView1.Rows(rowcount).Cells(7).Value)
+                saveFile.WriteLine(DataGridView1.Rows(rowcount).Cells(9).Value)
+
+            Next
+            saveFile.Close()
+            ' Disabling Save is also the signal the form's Dispose checks before asking whether to
+            ' save changes.
+            btnsave.Enabled = False
+        Catch ex As Exception
+            MsgBox("There was an Error while trying to save to the profile specified", MsgBoxStyle.OkOnly)
+        End Try
+
+    End Sub
+    ''' <summary>
+    ''' Clears the keyword queue and the grid, then rebuilds both from the chosen profile file. It
+    ''' reads four header lines, then seven-line records until a record's first line returns Nothing
+    ''' at end of file. If the file is missing, it shows a message and leaves the Save button as it
+    ''' was.
+    ''' </summary>
+    Public Sub cbprofile_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbprofile.SelectedIndexChanged
+
+        keywords.Clear()
+        Dim sitenumber1 As Integer
+        DataGridView1.Rows.Clear()
+        Dim filepathstring As String = My.Application.Info.DirectoryPath & "\profiles\" & cbprofile.Text & ".dat"
+        If File.Exists(filepathstring) Then
+            Dim keyword As String
+            Dim hstgoogletop As String
+            Dim hstgoogleprev As String
+            Dim hstyahoo As String
+            Dim hstyahoog As String
+            Dim hstbing As String
+            Dim hstbingg As String
+
+            Dim profile As IO.TextReader = New StreamReader(filepathstring)
+            searchkeyword = profile.ReadLine()
+            ' Same trailing-slash rule the timer applies to each search result, so exact
+            ' comparisons see both sides in the same form.
+            If Microsoft.VisualBasic.Right(searchkeyword, 1) <> "/" And searchkeyword.IndexOf("/p?") = -1 And searchkeyword.IndexOf("dir.") = -1 And Microsoft.VisualBasic.Right(searchkeyword, 4) <> ".bmp" And Microsoft.VisualBasic.Right(searchkeyword, 5) <> ".html" And Microsoft.VisualBasic.Right(searchkeyword, 4) <> ".htm" And Microsoft.VisualBasic.Right(searchkeyword, 4) <> ".php" Then
+                searchkeyword = searchkeyword & "/"
+            End If
+
+            google = profile.ReadLine()
+            language = profile.ReadLine()
+            Dim exactmatchstring As String
+            exactmatchstring = profile.ReadLine()
+
+            ' Only the exact text "fuzzy match" selects substring matching. Any other value,
+            ' including Nothing, selects exact matching.
+            If exactmatchstring = "fuzzy match" Then
+                exactmatch = False
+            Else
+                exactmatch = True
+            End If
+
+            Do
+                keyword = profile.ReadLine()
+                ' End of file is tested only on a record's first line. A shorter final record
+                ' leaves its later fields as Nothing.
+                If keyword Is Nothing Then
+                    Exit Do
+                End If
+                ' The saved current position is read into the Prev variable, and the saved best
+                ' position into the Top variable.
+                hstgoogleprev = profile.ReadLine()
+                hstgoogletop = profile.ReadLine()
+                hstyahoo = profile.ReadLine()
+                hstyahoog = profile.ReadLine()
+                hstbing = profile.ReadLine()
+                hstbingg = profile.ReadLine()
+
+                ' The queue and the grid get one entry per record, in the same order, which the
+                ' timer's row counter depends on.
+                keywords.Add(keyword)
+
+                sitenumber1 = DataGridView1.Rows.Add()
+
+                DataGridView1.Rows.Item(sitenumber1).Cells(0).Value = keyword
+                ' Current columns start at 0 until a scan fills them in.
+                DataGridView1.Rows.Item(sitenumber1).Cells(1).Value = 0
+                DataGridView1.Rows.Item(sitenumber1).Cells(2).Value = hstgoogleprev
+                DataGridView1.Rows.Item(sitenumber1).Cells(3).Value = hstgoogletop
+                DataGridView1.Rows.Item(sitenumber1).Cells(4).Value = 0
+                DataGridView1.Rows.Item(sitenumber1).Cells(5).Value = hstyahoo
+                DataGridView1.Rows.Item(sitenumber1).Cells(6).Value = hstyahoog
+                DataGridView1.Rows.Item(sitenumber1).Cells(7).Value = 0
+                DataGridView1.Rows.Item(sitenumber1).Cells(8).Value = hstbing
+                DataGridView1.Rows.Item(sitenumber1).Cells(9).Value = hstbingg
+
+            Loop
+            profile.Close()
+            profile = Nothing
+        Else
+            MsgBox("User profile could not be found!", MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        ' A freshly loaded profile has nothing unsaved, so Save stays disabled until a scan
+        ' completes.
+        btnsave.Enabled = False
+    End Sub
+
+    ''' <summary>
+    ''' Copies the loaded profile's state into the edit form: site text, match mode, domain,
+    ''' language and keyword list. Stored codes are mapped to the text shown in its combo boxes.
+    ''' This form is then disabled while the edit form is shown.
+    ''' </summary>
+    Private Sub btneditprofile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btneditprofile.Click
+        If cbprofile.Text = String.Empty Then
+            MsgBox("You have not currently selected a profile to edit", MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        editprofile.cbprofiles.Text = cbprofile.Text
+        editprofile.txtkeyword.Text = searchkeyword
+        editprofile.chkexact.Checked = exactmatch
+        editprofile.google = google
+
+        editprofile.language = language
+
+        ' A domain not listed here leaves the edit form's domain combo text as it was.
+        Select Case google
+            Case "google.ca"
+                editprofile.cbgoogle.Text = "Google.ca"
+            Case "google.com.ag"
+                editprofile.cbgoogle.Text = "Google.com.ag"
+
+            Case "google.com.br"
+                editprofile.cbgoogle.Text = "Google.com.br"
+
+            Case "google.com.co"
+                editprofile.cbgoogle.Text = "Google.com.co"
+            Case "google.com.gt"
+                editprofile.cbgoogle.Text = "Google.com.gt"
+
+            Case "google.com.mx"
+                editprofile.cbgoogle.Text = "Google.com.mx"
+
+            Case "google.com.pa"
+                editprofile.cbgoogle.Text = "Google.com.pa"
+
+            Case "google.com.pr"
+                editprofile.cbgoogle.Text = "Google.com.pr"
+
+            Case "google.ac"
+                editprofile.cbgoogle.Text = "google.ac"
+
+            Case "google.ad"
+                editprofile.cbgoogle.Text = "google.ad"
+
+            Case "google.ae"
+                editprofile.cbgoogle.Text = "google.ae"
+
+            Case "google.com.af"
+                editprofile.cbgoogle.Text = "google.com.af"
+
+            Case "google.am"
+                editprofile.cbgoogle.Text = "google.am"
+
+            Case "google.as"
+                editprofile.cbgoogle.Text = "google.as"
+
+            Case "google.at"
+                editprofile.cbgoogle.Text = "google.at"
+
+            Case "google.az"
+                editprofile.cbgoogle.Text = "google.az"
+
+            Case "google.com.tr"
+                editprofile.cbgoogle.Text = "google.com.tr"
+
+        End Select
+
+
+        ' Same mapping for the language code. An unlisted code leaves the language combo text
+        ' unchanged.
+        Select Case language
+            Case "en-ca"
+                editprofile.cblanguage.Text = "Canada - English"
+            Case "es-ag"
+                editprofile.cblanguage.Text = "Antigua & Barbuda - Español"
+            Case "pt-br"
+                editprofile.cblanguage.Text = "Brazil - Português"
+            Case "es-co"
+                editprofile.cblanguage.Text = "Colombia - Español"
+            Case "es-gt"
+                editprofile.cblanguage.Text = "Guatemala - Español"
+            Case "es-mx"
+                editprofile.cblanguage.Text = "Mexico - Español"
+            Case "es-pa"
+                editprofile.cblanguage.Text = "Panama - Español"
+            Case "es-pr"
+                editprofile.cblanguage.Text = "Puerto Rico - Español"
+            Case "en-ac"
+                editprofile.cblanguage.Text = "Ascension Island - English"
+            Case "en-ad"
+                editprofile.cblanguage.Text = "Andorra - English"
+            Case "ar-ae"
+                editprofile.cblanguage.Text = "United Arab Emirates - العربية"
+            Case "ps-af"
+                editprofile.cblanguage.Text = "Afghanistan - پښتو"
+            Case "hy-am"
+                editprofile.cblanguage.Text = "Armenia - հայերեն"
+            Case "en-as"
+                editprofile.cblanguage.Text = "AmericanSamoa - English"
+            Case "de-at"
+                editprofile.cblanguage.Text = "Austria - Deutsch"
+            Case "az"
+                editprofile.cblanguage.Text = "Azerbaijan - Azərbaycanca"
+            Case "tr-tr"
+                editprofile.cblanguage.Text = "Turkey - Türkçe"
+
+        End Select
+        editprofile.clb.Text = String.Empty
+        Dim i As Integer
+        ' Writes the current contents of the keywords list, one per line.
+        For i = 0 To keywords.Count - 1
+            editprofile.clb.AppendText(keywords.Item(i).ToString & vbCrLf)
+        Next
+        If editprofile.clb.Text.Length > 0 Then
+            editprofile.clb.Text = Microsoft.VisualBasic.Left(editprofile.clb.Text, editprofile.clb.Text.Length - 1)
+        End If
+        editprofile.Visible = True
+        Me.Enabled = False
+    End Sub
+End Class
+End Namespace
