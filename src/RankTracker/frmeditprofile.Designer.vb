@@ -7,8 +7,8 @@ Partial Class frmeditprofile
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
-            frmtracker.Enabled = True
-            frmtracker.BringToFront()
+            frmmain.Enabled = True
+            frmmain.BringToFront()
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If

@@ -8,8 +8,8 @@ Public Class frmeditprofile
         ' Hiding keeps this instance, so the tracker has to be re-enabled here because Dispose,
         ' which also re-enables it, does not run.
         Me.Visible = False
-        frmtracker.Enabled = True
-        frmtracker.BringToFront()
+        frmmain.Enabled = True
+        frmmain.BringToFront()
     End Sub
     Private Sub btnsaveprofile_Click(sender As Object, e As EventArgs) Handles btnsaveprofile.Click
         If txtprofilename.Text = String.Empty Then
@@ -46,14 +46,14 @@ Public Class frmeditprofile
                 ' Figures come from cells 2, 3, 5, 6, 8 and 9 of the tracker row whose first cell
                 ' equals the trimmed keyword. The loop does not stop at a match, so with duplicate
                 ' rows the last one wins. A keyword with no row gets zeros.
-                For j As Integer = 0 To frmtracker.dgkeywords.Rows.Count - 1
-                    If currentKeyword = frmtracker.dgkeywords.Rows(j).Cells(0).Value Then
-                        kG1 = frmtracker.dgkeywords.Rows(j).Cells(2).Value
-                        kG2 = frmtracker.dgkeywords.Rows(j).Cells(3).Value
-                        gM1 = frmtracker.dgkeywords.Rows(j).Cells(5).Value
-                        gM2 = frmtracker.dgkeywords.Rows(j).Cells(6).Value
-                        kY1 = frmtracker.dgkeywords.Rows(j).Cells(8).Value
-                        kY2 = frmtracker.dgkeywords.Rows(j).Cells(9).Value
+                For j As Integer = 0 To frmmain.ResultsGrid.Rows.Count - 1
+                    If currentKeyword = frmmain.ResultsGrid.Rows(j).Cells(0).Value Then
+                        kG1 = frmmain.ResultsGrid.Rows(j).Cells(2).Value
+                        kG2 = frmmain.ResultsGrid.Rows(j).Cells(3).Value
+                        gM1 = frmmain.ResultsGrid.Rows(j).Cells(5).Value
+                        gM2 = frmmain.ResultsGrid.Rows(j).Cells(6).Value
+                        kY1 = frmmain.ResultsGrid.Rows(j).Cells(8).Value
+                        kY2 = frmmain.ResultsGrid.Rows(j).Cells(9).Value
                     End If
                 Next
                 sw.WriteLine(txtkeywords.Lines(i).ToString)
@@ -68,11 +68,11 @@ Public Class frmeditprofile
             ' read an incomplete file.
             sw.Close()
             Me.Visible = False
-            frmtracker.Enabled = True
-            frmtracker.BringToFront()
+            frmmain.Enabled = True
+            frmmain.BringToFront()
             ' Calling the tracker's own handler reloads the selected profile so its grid shows the
             ' saved data.
-            frmtracker.cbprofile_SelectedIndexChanged(sender, New EventArgs)
+            frmmain.cbprofile_SelectedIndexChanged(sender, New EventArgs)
 
 
         Catch ex As Exception

@@ -381,7 +381,7 @@ Public Class frmmain
         Dim trial As FileInfo() = filesInSelectBox.GetFiles("*.ini")
 
         For Each tempfile As FileInfo In trial
-            Dim profilename As String = tempfile.ToString
+            Dim profilename As String = tempfile.Name
             profilename = Microsoft.VisualBasic.Left(profilename, profilename.Length - 4)
             Me.ProfileComboBox.Items.Add(profilename)
         Next
@@ -395,12 +395,12 @@ Public Class frmmain
     End Sub
 
     Private Sub btnproxy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProxyButton.Click
-        proxmanager.Visible = True
+        frmproxy.Visible = True
         Me.Enabled = False
     End Sub
 
     Private Sub btncreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreateButton.Click
-        createprofile.Visible = True
+        frmnewprofile.Visible = True
         Me.Enabled = False
     End Sub
 
@@ -428,7 +428,7 @@ Public Class frmmain
                         Dim trial As FileInfo() = filesInSelectBox.GetFiles("*.ini")
 
                         For Each tempfile As FileInfo In trial
-                            Dim profilename As String = tempfile.ToString
+                            Dim profilename As String = tempfile.Name
                             profilename = Microsoft.VisualBasic.Left(profilename, profilename.Length - 4)
                             Me.ProfileComboBox.Items.Add(profilename)
                         Next
@@ -725,17 +725,17 @@ Public Class frmmain
         If ProfileComboBox.Text = "" Then
             MsgBox("Choose a profile to delete!")
         Else
-            editprofile.cbeditprofile.Text = ProfileComboBox.Text
-            editprofile.txtkeyword.Text = lastKeyword
-            editprofile.chkdelay.Checked = delayRank
-            editprofile.google = lastGoogle
-            editprofile.language = lastLanguage
+            frmeditprofile.txtprofilename.Text = ProfileComboBox.Text
+            frmeditprofile.txtwebsite.Text = lastKeyword
+            frmeditprofile.chkdomain.Checked = delayRank
+            frmeditprofile.google = lastGoogle
+            frmeditprofile.language = lastLanguage
             Dim searchgoogle As String
             Dim ChosenIndice As Integer = lastGoogle.IndexOf("google.")
             searchgoogle = Microsoft.VisualBasic.Right(lastGoogle, lastGoogle.Length - ChosenIndice)
-            For i = 0 To editprofile.cbgdomain.Items.Count - 1
-                If editprofile.cbgdomain.Items(i).ToString.IndexOf(searchgoogle) <> -1 Then
-                    editprofile.cbgdomain.Text = editprofile.cbgdomain.Items(i).ToString
+            For i = 0 To frmeditprofile.cblocal.Items.Count - 1
+                If frmeditprofile.cblocal.Items(i).ToString.IndexOf(searchgoogle) <> -1 Then
+                    frmeditprofile.cblocal.Text = frmeditprofile.cblocal.Items(i).ToString
                     Exit For
                 End If
             Next
@@ -743,122 +743,122 @@ Public Class frmmain
             ' is.
             Select Case lastLanguage
                 Case "ro"
-                    editprofile.cblang.Text = "Romanian"
+                    frmeditprofile.cblanguage.Text = "Romanian"
                 Case "us"
-                    editprofile.cblang.Text = "English (US)"
+                    frmeditprofile.cblanguage.Text = "English (US)"
                 Case "gb"
-                    editprofile.cblang.Text = "English (UK)"
+                    frmeditprofile.cblanguage.Text = "English (UK)"
                 Case "au"
-                    editprofile.cblang.Text = "English (AU)"
+                    frmeditprofile.cblanguage.Text = "English (AU)"
                 Case "ca"
-                    editprofile.cblang.Text = "English (CA)"
+                    frmeditprofile.cblanguage.Text = "English (CA)"
                 Case "se"
-                    editprofile.cblang.Text = "Swedish"
+                    frmeditprofile.cblanguage.Text = "Swedish"
                 Case "no"
-                    editprofile.cblang.Text = "Norwegian"
+                    frmeditprofile.cblanguage.Text = "Norwegian"
                 Case "fi"
-                    editprofile.cblang.Text = "Finnish"
+                    frmeditprofile.cblanguage.Text = "Finnish"
                 Case "fr"
-                    editprofile.cblang.Text = "French"
+                    frmeditprofile.cblanguage.Text = "French"
                 Case "be"
-                    editprofile.cblang.Text = "Belgian"
+                    frmeditprofile.cblanguage.Text = "Belgian"
                 Case "dk"
-                    editprofile.cblang.Text = "Danish"
+                    frmeditprofile.cblanguage.Text = "Danish"
                 Case "hu"
-                    editprofile.cblang.Text = "Hungarian"
+                    frmeditprofile.cblanguage.Text = "Hungarian"
                 Case "it"
-                    editprofile.cblang.Text = "Italian"
+                    frmeditprofile.cblanguage.Text = "Italian"
                 Case "lv"
-                    editprofile.cblang.Text = "Latvian"
+                    frmeditprofile.cblanguage.Text = "Latvian"
                 Case "nl"
-                    editprofile.cblang.Text = "Dutch"
+                    frmeditprofile.cblanguage.Text = "Dutch"
                 Case "pl"
-                    editprofile.cblang.Text = "Polish"
+                    frmeditprofile.cblanguage.Text = "Polish"
                 Case "pt"
-                    editprofile.cblang.Text = "Portuguese"
+                    frmeditprofile.cblanguage.Text = "Portuguese"
                 Case "ru"
-                    editprofile.cblang.Text = "Russian"
+                    frmeditprofile.cblanguage.Text = "Russian"
                 Case "es"
-                    editprofile.cblang.Text = "Spanish"
+                    frmeditprofile.cblanguage.Text = "Spanish"
                 Case "cz"
-                    editprofile.cblang.Text = "Czech"
+                    frmeditprofile.cblanguage.Text = "Czech"
                 Case "al"
-                    editprofile.cblang.Text = "Albanian"
+                    frmeditprofile.cblanguage.Text = "Albanian"
                 Case "by"
-                    editprofile.cblang.Text = "Belarus"
+                    frmeditprofile.cblanguage.Text = "Belarus"
                 Case "bg"
-                    editprofile.cblang.Text = "Bulgarian"
+                    frmeditprofile.cblanguage.Text = "Bulgarian"
                 Case "hr"
-                    editprofile.cblang.Text = "Croatian"
+                    frmeditprofile.cblanguage.Text = "Croatian"
                 Case "gr"
-                    editprofile.cblang.Text = "Greek"
+                    frmeditprofile.cblanguage.Text = "Greek"
                 Case "ua"
-                    editprofile.cblang.Text = "Ukrainian"
+                    frmeditprofile.cblanguage.Text = "Ukrainian"
                 Case "sl"
-                    editprofile.cblang.Text = "Slovakian"
+                    frmeditprofile.cblanguage.Text = "Slovakian"
                 Case "sb"
-                    editprofile.cblang.Text = "Serbian"
+                    frmeditprofile.cblanguage.Text = "Serbian"
                 Case "cn"
-                    editprofile.cblang.Text = "Chinese"
+                    frmeditprofile.cblanguage.Text = "Chinese"
                 Case "jp"
-                    editprofile.cblang.Text = "Japanese"
+                    frmeditprofile.cblanguage.Text = "Japanese"
                 Case "kr"
-                    editprofile.cblang.Text = "Korean"
+                    frmeditprofile.cblanguage.Text = "Korean"
                 Case "in"
-                    editprofile.cblang.Text = "Indian"
+                    frmeditprofile.cblanguage.Text = "Indian"
                 Case "br"
-                    editprofile.cblang.Text = "Brasilian"
+                    frmeditprofile.cblanguage.Text = "Brasilian"
                 Case "mx"
-                    editprofile.cblang.Text = "Mexican"
+                    frmeditprofile.cblanguage.Text = "Mexican"
                 Case "xa"
-                    editprofile.cblang.Text = "Saudian"
+                    frmeditprofile.cblanguage.Text = "Saudian"
                 Case "tr"
-                    editprofile.cblang.Text = "Turkish"
+                    frmeditprofile.cblanguage.Text = "Turkish"
                 Case "ie"
-                    editprofile.cblang.Text = "Irish"
+                    frmeditprofile.cblanguage.Text = "Irish"
                 Case "de"
-                    editprofile.cblang.Text = "German"
+                    frmeditprofile.cblanguage.Text = "German"
                 Case "at"
-                    editprofile.cblang.Text = "Austrian"
+                    frmeditprofile.cblanguage.Text = "Austrian"
                 Case "ch"
-                    editprofile.cblang.Text = "Swiss"
+                    frmeditprofile.cblanguage.Text = "Swiss"
                 Case "ee"
-                    editprofile.cblang.Text = "Estonian"
+                    frmeditprofile.cblanguage.Text = "Estonian"
                 Case "lt"
-                    editprofile.cblang.Text = "Lithuanian"
+                    frmeditprofile.cblanguage.Text = "Lithuanian"
                 Case "si"
-                    editprofile.cblang.Text = "Slovenian"
+                    frmeditprofile.cblanguage.Text = "Slovenian"
                 Case "is"
-                    editprofile.cblang.Text = "Icelandic"
+                    frmeditprofile.cblanguage.Text = "Icelandic"
                 Case "nz"
-                    editprofile.cblang.Text = "English (NZ)"
+                    frmeditprofile.cblanguage.Text = "English (NZ)"
                 Case "za"
-                    editprofile.cblang.Text = "English (ZA)"
+                    frmeditprofile.cblanguage.Text = "English (ZA)"
                 Case "ar"
-                    editprofile.cblang.Text = "Argentinian"
+                    frmeditprofile.cblanguage.Text = "Argentinian"
                 Case "cl"
-                    editprofile.cblang.Text = "Chilean"
+                    frmeditprofile.cblanguage.Text = "Chilean"
                 Case "co"
-                    editprofile.cblang.Text = "Colombian"
+                    frmeditprofile.cblanguage.Text = "Colombian"
                 Case "il"
-                    editprofile.cblang.Text = "Hebrew"
+                    frmeditprofile.cblanguage.Text = "Hebrew"
                 Case "th"
-                    editprofile.cblang.Text = "Thai"
+                    frmeditprofile.cblanguage.Text = "Thai"
                 Case "vn"
-                    editprofile.cblang.Text = "Vietnamese"
+                    frmeditprofile.cblanguage.Text = "Vietnamese"
                 Case "id"
-                    editprofile.cblang.Text = "Indonesian"
+                    frmeditprofile.cblanguage.Text = "Indonesian"
                 Case "my"
-                    editprofile.cblang.Text = "Malaysian"
+                    frmeditprofile.cblanguage.Text = "Malaysian"
                 Case "ph"
-                    editprofile.cblang.Text = "Filipino"
+                    frmeditprofile.cblanguage.Text = "Filipino"
             End Select
-            editprofile.txtkeywords.Text = ""
+            frmeditprofile.txtkeywords.Text = ""
             For i = 0 To keywords2.Count - 1
-                editprofile.txtkeywords.AppendText(keywords2.Item(i).ToString + vbCrLf)
+                frmeditprofile.txtkeywords.AppendText(keywords2.Item(i).ToString + vbCrLf)
             Next
-            editprofile.Text = Microsoft.VisualBasic.Left(editprofile.Text, editprofile.Text.Length - 1)
-            editprofile.Visible = True
+            frmeditprofile.Text = Microsoft.VisualBasic.Left(frmeditprofile.Text, frmeditprofile.Text.Length - 1)
+            frmeditprofile.Visible = True
             Me.Enabled = False
         End If
     End Sub

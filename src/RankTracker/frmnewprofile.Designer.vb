@@ -7,8 +7,8 @@ Partial Class frmnewprofile
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
-            Form1.Enabled = True
-            Form1.BringToFront()
+            frmmain.Enabled = True
+            frmmain.BringToFront()
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If

@@ -111,10 +111,10 @@ Public Class frmnewprofile
             textWriter.Close()
             ' The form is only hidden, so Dispose does not run; Form1 is re-enabled here instead.
             Me.Visible = False
-            Form1.Enabled = True
-            Form1.BringToFront()
+            frmmain.Enabled = True
+            frmmain.BringToFront()
             ' This adds the new profile to Form1's list so it can be chosen straight away.
-            Form1.ComboBox1.Items.Add(ProfileNameTextBox.Text)
+            frmmain.ProfileComboBox.Items.Add(ProfileNameTextBox.Text)
             Return
         Catch ex As Exception
             MsgBox("An error occurred while creating your profile. Please try again later")

@@ -3,7 +3,7 @@ Public Class frmproxy
 
     Private Sub ProxyOkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProxyOkButton.Click
         Me.Visible = False
-        Form1.Enabled = True
+        frmmain.Enabled = True
 
         Dim addedCount As Integer
         Dim proxy As String
@@ -20,16 +20,16 @@ Public Class frmproxy
 
                     ' Split at the first colon, so "host:" adds an empty port and later colons
                     ' stay in the port. Both lists grow together, keeping them index-aligned.
-                    Form1.proxyserver.Add(proxy.Substring(0, proxyString))
-                    Form1.proxyport.Add(proxy.Substring(proxyString + 1, proxy.Length - proxyString - 1))
+                    frmmain.proxyserver.Add(proxy.Substring(0, proxyString))
+                    frmmain.proxyport.Add(proxy.Substring(proxyString + 1, proxy.Length - proxyString - 1))
                     addedCount += 1
 
                 End If
             Next
 
-            Form1.Label6.Text = addedCount.ToString & " proxy added"
+            frmmain.MinLabel.Text = addedCount.ToString & " proxy added"
         End If
-        Form1.BringToFront()
+        frmmain.BringToFront()
 
     End Sub
 

@@ -444,7 +444,7 @@ Public Class frmmain
     ''' meanwhile.
     ''' </summary>
     Private Sub btnproxy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnproxy.Click
-        proxyform.Visible = True
+        RankTracker.frmproxy.Visible = True
         Me.Enabled = False
     End Sub
 
@@ -453,7 +453,7 @@ Public Class frmmain
     ''' it.
     ''' </summary>
     Private Sub btncreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncreate.Click
-        createprofile.Visible = True
+        RankTracker.frmnewprofile.Visible = True
         Me.Enabled = False
 
     End Sub
@@ -833,63 +833,63 @@ Public Class frmmain
             MsgBox("You have not currently selected a profile to edit", MsgBoxStyle.OkOnly)
             Exit Sub
         End If
-        editprofile.cbprofiles.Text = cbprofile.Text
-        editprofile.txtkeyword.Text = searchkeyword
-        editprofile.chkexact.Checked = exactmatch
-        editprofile.google = google
+        RankTracker.frmeditprofile.txtprofilename.Text = cbprofile.Text
+        RankTracker.frmeditprofile.txtwebsite.Text = searchkeyword
+        RankTracker.frmeditprofile.chkdomain.Checked = exactmatch
+        RankTracker.frmeditprofile.google = google
 
-        editprofile.language = language
+        RankTracker.frmeditprofile.language = language
 
         ' A domain not listed here leaves the edit form's domain combo text as it was.
         Select Case google
             Case "google.ca"
-                editprofile.cbgoogle.Text = "Google.ca"
+                RankTracker.frmeditprofile.cblocal.Text = "Google.ca"
             Case "google.com.ag"
-                editprofile.cbgoogle.Text = "Google.com.ag"
+                RankTracker.frmeditprofile.cblocal.Text = "Google.com.ag"
 
             Case "google.com.br"
-                editprofile.cbgoogle.Text = "Google.com.br"
+                RankTracker.frmeditprofile.cblocal.Text = "Google.com.br"
 
             Case "google.com.co"
-                editprofile.cbgoogle.Text = "Google.com.co"
+                RankTracker.frmeditprofile.cblocal.Text = "Google.com.co"
             Case "google.com.gt"
-                editprofile.cbgoogle.Text = "Google.com.gt"
+                RankTracker.frmeditprofile.cblocal.Text = "Google.com.gt"
 
             Case "google.com.mx"
-                editprofile.cbgoogle.Text = "Google.com.mx"
+                RankTracker.frmeditprofile.cblocal.Text = "Google.com.mx"
 
             Case "google.com.pa"
-                editprofile.cbgoogle.Text = "Google.com.pa"
+                RankTracker.frmeditprofile.cblocal.Text = "Google.com.pa"
 
             Case "google.com.pr"
-                editprofile.cbgoogle.Text = "Google.com.pr"
+                RankTracker.frmeditprofile.cblocal.Text = "Google.com.pr"
 
             Case "google.ac"
-                editprofile.cbgoogle.Text = "google.ac"
+                RankTracker.frmeditprofile.cblocal.Text = "google.ac"
 
             Case "google.ad"
-                editprofile.cbgoogle.Text = "google.ad"
+                RankTracker.frmeditprofile.cblocal.Text = "google.ad"
 
             Case "google.ae"
-                editprofile.cbgoogle.Text = "google.ae"
+                RankTracker.frmeditprofile.cblocal.Text = "google.ae"
 
             Case "google.com.af"
-                editprofile.cbgoogle.Text = "google.com.af"
+                RankTracker.frmeditprofile.cblocal.Text = "google.com.af"
 
             Case "google.am"
-                editprofile.cbgoogle.Text = "google.am"
+                RankTracker.frmeditprofile.cblocal.Text = "google.am"
 
             Case "google.as"
-                editprofile.cbgoogle.Text = "google.as"
+                RankTracker.frmeditprofile.cblocal.Text = "google.as"
 
             Case "google.at"
-                editprofile.cbgoogle.Text = "google.at"
+                RankTracker.frmeditprofile.cblocal.Text = "google.at"
 
             Case "google.az"
-                editprofile.cbgoogle.Text = "google.az"
+                RankTracker.frmeditprofile.cblocal.Text = "google.az"
 
             Case "google.com.tr"
-                editprofile.cbgoogle.Text = "google.com.tr"
+                RankTracker.frmeditprofile.cblocal.Text = "google.com.tr"
 
         End Select
 
@@ -898,51 +898,51 @@ Public Class frmmain
         ' unchanged.
         Select Case language
             Case "en-ca"
-                editprofile.cblanguage.Text = "Canada - English"
+                RankTracker.frmeditprofile.cblanguage.Text = "Canada - English"
             Case "es-ag"
-                editprofile.cblanguage.Text = "Antigua & Barbuda - Español"
+                RankTracker.frmeditprofile.cblanguage.Text = "Antigua & Barbuda - Español"
             Case "pt-br"
-                editprofile.cblanguage.Text = "Brazil - Português"
+                RankTracker.frmeditprofile.cblanguage.Text = "Brazil - Português"
             Case "es-co"
-                editprofile.cblanguage.Text = "Colombia - Español"
+                RankTracker.frmeditprofile.cblanguage.Text = "Colombia - Español"
             Case "es-gt"
-                editprofile.cblanguage.Text = "Guatemala - Español"
+                RankTracker.frmeditprofile.cblanguage.Text = "Guatemala - Español"
             Case "es-mx"
-                editprofile.cblanguage.Text = "Mexico - Español"
+                RankTracker.frmeditprofile.cblanguage.Text = "Mexico - Español"
             Case "es-pa"
-                editprofile.cblanguage.Text = "Panama - Español"
+                RankTracker.frmeditprofile.cblanguage.Text = "Panama - Español"
             Case "es-pr"
-                editprofile.cblanguage.Text = "Puerto Rico - Español"
+                RankTracker.frmeditprofile.cblanguage.Text = "Puerto Rico - Español"
             Case "en-ac"
-                editprofile.cblanguage.Text = "Ascension Island - English"
+                RankTracker.frmeditprofile.cblanguage.Text = "Ascension Island - English"
             Case "en-ad"
-                editprofile.cblanguage.Text = "Andorra - English"
+                RankTracker.frmeditprofile.cblanguage.Text = "Andorra - English"
             Case "ar-ae"
-                editprofile.cblanguage.Text = "United Arab Emirates - العربية"
+                RankTracker.frmeditprofile.cblanguage.Text = "United Arab Emirates - العربية"
             Case "ps-af"
-                editprofile.cblanguage.Text = "Afghanistan - پښتو"
+                RankTracker.frmeditprofile.cblanguage.Text = "Afghanistan - پښتو"
             Case "hy-am"
-                editprofile.cblanguage.Text = "Armenia - հայերեն"
+                RankTracker.frmeditprofile.cblanguage.Text = "Armenia - հայերեն"
             Case "en-as"
-                editprofile.cblanguage.Text = "AmericanSamoa - English"
+                RankTracker.frmeditprofile.cblanguage.Text = "AmericanSamoa - English"
             Case "de-at"
-                editprofile.cblanguage.Text = "Austria - Deutsch"
+                RankTracker.frmeditprofile.cblanguage.Text = "Austria - Deutsch"
             Case "az"
-                editprofile.cblanguage.Text = "Azerbaijan - Azərbaycanca"
+                RankTracker.frmeditprofile.cblanguage.Text = "Azerbaijan - Azərbaycanca"
             Case "tr-tr"
-                editprofile.cblanguage.Text = "Turkey - Türkçe"
+                RankTracker.frmeditprofile.cblanguage.Text = "Turkey - Türkçe"
 
         End Select
-        editprofile.clb.Text = String.Empty
+        RankTracker.frmeditprofile.txtkeywords.Text = String.Empty
         Dim i As Integer
         ' Writes the current contents of the keywords list, one per line.
         For i = 0 To keywords.Count - 1
-            editprofile.clb.AppendText(keywords.Item(i).ToString & vbCrLf)
+            RankTracker.frmeditprofile.txtkeywords.AppendText(keywords.Item(i).ToString & vbCrLf)
         Next
-        If editprofile.clb.Text.Length > 0 Then
-            editprofile.clb.Text = Microsoft.VisualBasic.Left(editprofile.clb.Text, editprofile.clb.Text.Length - 1)
+        If RankTracker.frmeditprofile.txtkeywords.Text.Length > 0 Then
+            RankTracker.frmeditprofile.txtkeywords.Text = Microsoft.VisualBasic.Left(RankTracker.frmeditprofile.txtkeywords.Text, RankTracker.frmeditprofile.txtkeywords.Text.Length - 1)
         End If
-        editprofile.Visible = True
+        RankTracker.frmeditprofile.Visible = True
         Me.Enabled = False
     End Sub
 End Class
