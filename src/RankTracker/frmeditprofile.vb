@@ -16,15 +16,15 @@ Public Class frmeditprofile
             MsgBox("Invalid profile name")
             Exit Sub
         End If
-        Dim profilesPath As String = My.Application.Info.DirectoryPath & "Profiles\"
-        Dim profFile As String = profilesPath & txtprofilename.Text & ".txt"
-        File.Delete(profFile)
+        Dim profilesPath As String = My.Application.Info.DirectoryPath & "\projects\"
+        Dim profFile As String = profilesPath & txtprofilename.Text & ".ini"
         If txtkeywords.Text = String.Empty Then
             MsgBox("Invalid Keywords, please enter at least 1 keyword.")
             Exit Sub
         End If
+        File.Delete(profFile)
         Try
-            ' File layout: website, gl line, lr line, then T or F for exact domain match. After
+            ' File layout: website, gl line, lr line, then True or False for exact domain match. After
             ' that come seven lines per keyword: the keyword, then kG1, kG2, gM1, gM2, kY1 and
             ' kY2. Any reader of the file must follow this order.
             Dim sw As New StreamWriter(profFile)
@@ -34,9 +34,9 @@ Public Class frmeditprofile
             sw.WriteLine(google)
             sw.WriteLine(language)
             If chkdomain.Checked = False Then
-                sw.WriteLine("F")
+                sw.WriteLine("False")
             Else
-                sw.WriteLine("T")
+                sw.WriteLine("True")
             End If
             For i As Integer = 0 To txtkeywords.Lines.Count - 1
                 Dim currentKeyword As String = Trim(txtkeywords.Lines(i).ToString)

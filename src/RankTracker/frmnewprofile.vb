@@ -16,7 +16,7 @@ Public Class frmnewprofile
 
         ' These defaults match the initial combo texts "Google.com" and "en", because
         ' SelectedIndexChanged only fires when the user picks an entry.
-        extension = "hl=en&gl=us&country=us&lr=lang_en&"
+        extension = "http://www.google.com"
         language = "lang_en"
 
     End Sub
@@ -57,8 +57,8 @@ Public Class frmnewprofile
         End If
         Dim directory As String
         Dim filepath As String
-        directory = My.Application.Info.DirectoryPath + "\Profiles\"
-        filepath = directory & ProfileNameTextBox.Text & ".txt"
+        directory = My.Application.Info.DirectoryPath + "\projects\"
+        filepath = directory & ProfileNameTextBox.Text & ".ini"
 
         ' StreamWriter would overwrite an existing file, so duplicate names are refused here.
         If System.IO.File.Exists(filepath) = True Then
@@ -74,15 +74,15 @@ Public Class frmnewprofile
         Dim textWriter As System.IO.StreamWriter
 
         Try
-            ' If the Profiles folder is missing, this throws and the generic message is shown.
+            ' If the projects folder is missing, this throws and the generic message is shown.
             textWriter = New System.IO.StreamWriter(filepath)
             textWriter.WriteLine(WebsiteTextBox.Text)
             textWriter.WriteLine(extension)
             textWriter.WriteLine(language)
             If DomainCheckBox.Checked = False Then
-                textWriter.WriteLine("anddomain=true")
+                textWriter.WriteLine("False")
             Else
-                textWriter.WriteLine("anddomain=false")
+                textWriter.WriteLine("True")
             End If
 
 
@@ -109,11 +109,11 @@ Public Class frmnewprofile
 
 
             textWriter.Close()
-            ' The form is only hidden, so Dispose does not run; Form1 is re-enabled here instead.
+            ' The form is only hidden, so Dispose does not run; frmmain is re-enabled here instead.
             Me.Visible = False
             frmmain.Enabled = True
             frmmain.BringToFront()
-            ' This adds the new profile to Form1's list so it can be chosen straight away.
+            ' This adds the new profile to frmmain's list so it can be chosen straight away.
             frmmain.ProfileComboBox.Items.Add(ProfileNameTextBox.Text)
             Return
         Catch ex As Exception
@@ -134,10 +134,8 @@ Public Class frmnewprofile
 
     Private Sub LocaleComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LocaleComboBox.SelectedIndexChanged
         Dim text As String = LocaleComboBox.Text
-        Dim location As Integer = text.IndexOf("Google.")
-        ' This replaces the whole default set in Load, so the country and lr parts are no longer
-        ' present once a domain is picked.
-        extension = "hl=en" + "&gl=" + Strings.Right(text, (text.Length - location - 2))
+        ' The chosen domain becomes the Google address that the check puts before "/search?q=".
+        extension = "http://www." + Trim(text).ToLower()
     End Sub
 
     Private Sub KeyPress_Event2(ByVal sender As System.Object, _
