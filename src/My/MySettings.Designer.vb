@@ -43,6 +43,24 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://ro.search.yahoo.com/search?p=")>  _
+        Public ReadOnly Property YahooSearchAddress() As String
+            Get
+                Return CType(Me("YahooSearchAddress"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.bing.com/search?q=")>  _
+        Public ReadOnly Property BingSearchAddress() As String
+            Get
+                Return CType(Me("BingSearchAddress"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -164,7 +164,7 @@ Public Class frmmain
     End Function
 
     ''' <summary>
-    ''' Always queries the fixed Yahoo host through a single WebClient. No timeout is set on this
+    ''' Queries the YahooSearchAddress setting through a single WebClient. No timeout is set on this
     ''' path.
     ''' </summary>
     Function YahooSearch(ByVal whattosearchfor)
@@ -174,7 +174,7 @@ Public Class frmmain
         Dim resultshtml As ArrayList
         Dim results As New ArrayList
 
-        Dim gtest As String = "https://ro.search.yahoo.com/search?p=" + whattosearchfor + "&ei=UTF-8&n=100"
+        Dim gtest As String = My.Settings.YahooSearchAddress + whattosearchfor + "&ei=UTF-8&n=100"
 
         Dim esh As New WebClient()
 
@@ -254,7 +254,7 @@ Public Class frmmain
         Dim resultshtml As ArrayList
         Dim results As New ArrayList
 
-        Dim gtest As String = "https://www.bing.com/search?q=" + whattosearchfor + "&ei=UTF-8&n=100"
+        Dim gtest As String = My.Settings.BingSearchAddress + whattosearchfor + "&ei=UTF-8&n=100"
         Dim success = False
         Do
             Try
@@ -467,9 +467,8 @@ Public Class frmmain
             End If
         Else
             ' Stopping sets seekG, so failed requests return at once instead of retrying, and
-            ' checkrank stops after the tick that is running.
+            ' checkrank stops after its next tick.
             seekG = True
-            SearchTimer.Stop()
         End If
     End Sub
 
