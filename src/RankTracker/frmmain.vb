@@ -91,6 +91,7 @@ Public Class frmmain
                     ' lasthost ends with "/" and is used for bare relative links.
                     firsthost = "http://" & webResponse.ResponseUri.Host.ToString
                     lasthost = "http://" & webResponse.ResponseUri.Host.ToString & "/"
+                    webResponse.Close()
                 Else
                     Dim webRequest As WebRequest = WebRequest.Create(gtest)
                     Dim webResponse As WebResponse = webRequest.GetResponse
@@ -99,6 +100,7 @@ Public Class frmmain
                     search = streamReader.ReadToEnd
                     firsthost = "http://" & webResponse.ResponseUri.Host.ToString
                     lasthost = "http://" & webResponse.ResponseUri.Host.ToString & "/"
+                    webResponse.Close()
                 End If
                 success = True
             Catch
@@ -273,6 +275,7 @@ Public Class frmmain
                     search = streamReader.ReadToEnd
                     firsthost = "http://" & webResponse.ResponseUri.Host.ToString
                     lasthost = "http://" & webResponse.ResponseUri.Host.ToString & "/"
+                    webResponse.Close()
                 Else
                     Dim webRequest As WebRequest = WebRequest.Create(gtest)
                     Dim webResponse As WebResponse = webRequest.GetResponse
@@ -281,6 +284,7 @@ Public Class frmmain
                     search = streamReader.ReadToEnd
                     firsthost = "http://" & webResponse.ResponseUri.Host.ToString
                     lasthost = "http://" & webResponse.ResponseUri.Host.ToString & "/"
+                    webResponse.Close()
                 End If
 
                 success = True
@@ -980,7 +984,7 @@ Public Class frmmain
                     If Not File.Exists(My.Application.Info.DirectoryPath + "\updater.exe") Then
                         MsgBox("I can't find the updater program! Please contact support to solve the problem.")
                     Else
-                        Process.Start(My.Application.Info.DirectoryPath + "\updater.exe", "semirelease")
+                        Process.Start(Path.Combine(My.Application.Info.DirectoryPath, "updater.exe"), "semirelease")
                         ' Closing reaches the Dispose override, which asks about unsaved results
                         ' first.
                         Me.Close()
