@@ -21,6 +21,12 @@ Module UI
         Dim thread As New Thread(
             Sub()
                 WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", Server.Port)
+                ' The update check leaves its answer open, which holds one connection a window: the
+                ' program opens one window a run, the tests many.
+                ServicePointManager.FindServicePoint(New Uri("http://updates.example/"), WebRequest.DefaultWebProxy).ConnectionLimit = 1000
+                ' The start command's settings (stubs/App.exe.config): Yahoo and Bing through the proxy.
+                My.MySettings.Default("YahooSearchAddress") = "http://ro.search.yahoo.com/search?p="
+                My.MySettings.Default("BingSearchAddress") = "http://www.bing.com/search?q="
                 Messages.Clear()
                 Try
                     body()
