@@ -138,6 +138,17 @@ Public Class ProfileTests
     End Sub
 
     <Fact>
+    Sub EditAfterACheckListsTheProfilesKeywords()
+        Run(Sub()
+                Profiles("shop", Shop)
+                Dim main = MainWindow()
+                CheckTests.Check(main, "shop")
+                main.EditProfileButton.PerformClick()
+                Assert.Equal({"running shoes", "hiking boots", ""}, My.MyProject.Forms.frmeditprofile.txtkeywords.Lines)
+            End Sub)
+    End Sub
+
+    <Fact>
     Sub DeleteAsksAndRemovesTheProfileOrSaysNoneIsChosen()
         Run(Sub()
                 Profiles("shop", Shop, "blog", Shop)

@@ -857,8 +857,9 @@ Public Class frmmain
                     frmeditprofile.cblanguage.Text = "Filipino"
             End Select
             frmeditprofile.txtkeywords.Text = ""
-            For i = 0 To keywords2.Count - 1
-                frmeditprofile.txtkeywords.AppendText(keywords2.Item(i).ToString + vbCrLf)
+            ' The grid's rows, since a check empties keywords2. RowCount - 2 skips the new-row placeholder.
+            For i = 0 To ResultsGrid.RowCount - 2
+                frmeditprofile.txtkeywords.AppendText(ResultsGrid.Rows(i).Cells(0).Value.ToString + vbCrLf)
             Next
             frmeditprofile.Text = Microsoft.VisualBasic.Left(frmeditprofile.Text, frmeditprofile.Text.Length - 1)
             frmeditprofile.Visible = True
