@@ -5,7 +5,7 @@
 # program first.
 set -e
 cd "$(dirname "$0")"
-dotnet build RankTracker.slnx -v q -nologo | grep -E "error|rror\(s\)" || true
+dotnet build RankTracker.slnx -v q -nologo -clp:ErrorsOnly
 out=src/bin/Debug/net48
 cp stubs/App.exe.config $out/
 if [ "$1" = --updater ]; then cp stubs/Updater/bin/Debug/net48/updater.exe $out/; fi
