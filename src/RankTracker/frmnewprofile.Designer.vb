@@ -7,8 +7,10 @@ Partial Class frmnewprofile
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
-            frmmain.Enabled = True
-            frmmain.BringToFront()
+            If disposing Then
+                frmmain.Enabled = True
+                frmmain.BringToFront()
+            End If
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
