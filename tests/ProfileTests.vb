@@ -119,7 +119,7 @@ Public Class ProfileTests
                 Assert.Equal("shop", edit.txtprofilename.Text)
                 Assert.Equal("http://www.example.com/", edit.txtwebsite.Text)
                 Assert.False(edit.chkdomain.Checked)
-                Assert.Equal({"running shoes", "hiking boots", ""}, edit.txtkeywords.Lines)
+                Assert.Equal({"running shoes", "hiking boots"}, edit.txtkeywords.Lines)
                 edit.txtwebsite.Text = "http://www.example.org"
                 edit.chkdomain.Checked = True
                 edit.txtkeywords.Text = "running shoes" & vbCrLf & "trail shoes"
@@ -144,7 +144,23 @@ Public Class ProfileTests
                 Dim main = MainWindow()
                 CheckTests.Check(main, "shop")
                 main.EditProfileButton.PerformClick()
-                Assert.Equal({"running shoes", "hiking boots", ""}, My.MyProject.Forms.frmeditprofile.txtkeywords.Lines)
+                Assert.Equal({"running shoes", "hiking boots"}, My.MyProject.Forms.frmeditprofile.txtkeywords.Lines)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub EditOpenedTwiceKeepsItsTitleAndKeywords()
+        Run(Sub()
+                Profiles("shop", Shop)
+                Dim main = MainWindow()
+                Choose(main, "shop")
+                Dim edit As frmeditprofile = My.MyProject.Forms.frmeditprofile
+                For i As Integer = 1 To 2
+                    main.EditProfileButton.PerformClick()
+                    edit.btncancel.PerformClick()
+                Next
+                Assert.Equal("Edit a Profile", edit.Text)
+                Assert.Equal({"running shoes", "hiking boots"}, edit.txtkeywords.Lines)
             End Sub)
     End Sub
 

@@ -861,7 +861,9 @@ Public Class frmmain
             For i = 0 To ResultsGrid.RowCount - 2
                 frmeditprofile.txtkeywords.AppendText(ResultsGrid.Rows(i).Cells(0).Value.ToString + vbCrLf)
             Next
-            frmeditprofile.Text = Microsoft.VisualBasic.Left(frmeditprofile.Text, frmeditprofile.Text.Length - 1)
+            If frmeditprofile.txtkeywords.Text.Length > 0 Then
+                frmeditprofile.txtkeywords.Text = Microsoft.VisualBasic.Left(frmeditprofile.txtkeywords.Text, frmeditprofile.txtkeywords.Text.Length - 2)
+            End If
             frmeditprofile.Visible = True
             Me.Enabled = False
         End If
