@@ -22,7 +22,7 @@ Public Class UpdateTests
                             Dim main = MainWindow()
                             WaitFor(Function() main.IsDisposed)
                             Assert.StartsWith("Found a newer version", Assert.Single(Messages))
-                            WaitFor(Function() File.Exists(UpdaterLog))
+                            WaitFor(Function() File.Exists(UpdaterLog) AndAlso New FileInfo(UpdaterLog).Length > 0)
                             Assert.Equal("semirelease", File.ReadAllText(UpdaterLog))
                         End Sub)
     End Sub
