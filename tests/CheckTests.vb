@@ -37,6 +37,36 @@ Public Class CheckTests
     End Sub
 
     <Fact>
+    Sub HttpsResultsAndKeywordsWithAnAmpersandAreRanked()
+        Run(Sub()
+                Profiles("tents", "www.example.com|http://www.google.com|lang_en|False|tents & tarps|0|0|0|0|0|0")
+                Dim main = MainWindow()
+                Check(main, "tents")
+                Assert.Equal("tents & tarps|1|0|1|1|0|1|1|0|1", ProfileTests.Row(main, 0))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub ACheckThatCannotReachTheEnginesEndsWithNoPositions()
+        Run(Sub()
+                Profiles("shop", Shop)
+                Dim main = MainWindow()
+                ' Nothing listens on port 1, so every request fails at once.
+                WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", 1)
+                ' Stands in for the Stop click that a window busy retrying cannot take.
+                Dim stopped As Boolean = False
+                Dim stopper As New System.Threading.Timer(
+                    Sub()
+                        stopped = True
+                        GetType(frmmain).GetField("seekG", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(main, True)
+                    End Sub, Nothing, 15000, -1)
+                Check(main, "shop")
+                Assert.False(stopped)
+                Assert.Equal("running shoes|0|0|5|0|0|0|0|0|0", ProfileTests.Row(main, 0))
+            End Sub)
+    End Sub
+
+    <Fact>
     Sub StopEndsTheCheckEarly()
         Run(Sub()
                 Profiles("shop", "http://www.example.com|http://www.google.com|lang_en|False|hiking boots|0|0|0|0|0|0|cheap|0|0|0|0|0|0|running shoes|0|0|0|0|0|0")
@@ -99,7 +129,7 @@ Public Class CheckTests
     End Sub
 
     <Fact>
-    Sub CopyWritesTheGridAsTabSeparatedTextOrSaysItCannot()
+    Sub CopyWritesTheGridAsTabSeparatedTextAndCancelWritesNothing()
         Run(Sub()
                 Profiles("shop", Shop)
                 Dim main = MainWindow()
@@ -109,13 +139,15 @@ Public Class CheckTests
                 AnswerFile(main.SaveDialog, copy)
                 main.SaveAsButton.PerformClick()
                 Dim lines As String() = File.ReadAllLines(copy)
-                Assert.Equal("Keyword	Google realtime position	Google top position	Yahoo realtime position	Yahoo top position	Msn realtime position	Msn top position	Alexa Global Rank	Yahoo Indexed	Msn Indexed", lines(0))
+                Assert.Equal("Keyword	Google realtime position	Google previous position	Google top position	Yahoo realtime position	Yahoo previous position	Yahoo top position	Bing realtime position	Bing previous position	Bing top position", lines(0))
                 Assert.Equal("running shoes	0	0	5	0	0	0	0	0	0", lines(1))
                 Assert.Equal("hiking boots	0	0	0	0	0	0	0	0	1", lines(2))
+                File.Delete(copy)
                 Answer(DialogResult.OK)
                 AnswerFile(main.SaveDialog, Nothing)
                 main.SaveAsButton.PerformClick()
-                Assert.Equal({"Can't save the txt file! Might be in use by another program."}, Messages)
+                Assert.Empty(Messages)
+                Assert.False(File.Exists(copy))
             End Sub)
     End Sub
 End Class

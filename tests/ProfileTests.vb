@@ -64,6 +64,9 @@ Public Class ProfileTests
                 AnswerFile(create.FileDialog, list)
                 create.ImportKeywordsButton.PerformClick()
                 Assert.Equal({"running shoes", "hiking boots", "trail shoes"}, create.KeywordsTextBox.Lines)
+                AnswerFile(create.FileDialog, Nothing)
+                create.ImportKeywordsButton.PerformClick()
+                Assert.Equal({"running shoes", "hiking boots", "trail shoes"}, create.KeywordsTextBox.Lines)
             End Sub)
     End Sub
 
@@ -78,17 +81,17 @@ Public Class ProfileTests
                 Dim create As frmnewprofile = My.MyProject.Forms.frmnewprofile
                 create.SiteTextBox.Text = New Uri(page).AbsoluteUri
                 create.GrabButton.PerformClick()
-                Assert.Contains("trail shoes", create.KeywordsTextBox.Lines)
+                Assert.Equal("trail shoes", create.KeywordsTextBox.Lines(0))
                 Assert.Contains("sandals", create.KeywordsTextBox.Lines)
                 create.Close()
                 page = Path.Combine(Folder, "page2.html")
-                File.WriteAllText(page, "<html><head><title>Tags - trail shoes"">sandals</title></head></html>")
+                File.WriteAllText(page, "<html><head><title>trail shoes</title></head></html>")
                 Choose(main, "shop")
                 main.EditProfileButton.PerformClick()
                 Dim edit As frmeditprofile = My.MyProject.Forms.frmeditprofile
                 edit.txtsite.Text = New Uri(page).AbsoluteUri
                 edit.btngrab.PerformClick()
-                Assert.Equal({"running shoes", "hiking boots", "trail shoes", "sandals"}, edit.txtkeywords.Lines.Where(Function(l) l <> ""))
+                Assert.Equal({"running shoes", "hiking boots", "trail shoes"}, edit.txtkeywords.Lines.Where(Function(l) l <> ""))
             End Sub)
     End Sub
 
@@ -122,9 +125,10 @@ Public Class ProfileTests
                 Assert.Equal({"running shoes", "hiking boots"}, edit.txtkeywords.Lines)
                 edit.txtwebsite.Text = "http://www.example.org"
                 edit.chkdomain.Checked = True
+                edit.cblanguage.SelectedItem = "Latin American Spanish"
                 edit.txtkeywords.Text = "running shoes" & vbCrLf & "trail shoes"
                 edit.btnsaveprofile.PerformClick()
-                Dim saved As String = "http://www.example.org|http://www.google.com|lang_en|True|running shoes|3|1|4|2|0|5|trail shoes|0|0|0|0|0|0"
+                Dim saved As String = "http://www.example.org|http://www.google.com|lr=lang_es-419|True|running shoes|3|1|4|2|0|5|trail shoes|0|0|0|0|0|0"
                 Assert.Equal(saved, Lines("shop"))
                 Assert.Equal("trail shoes|0|0|0|0|0|0|0|0|0", Row(main, 1))
                 Assert.True(main.Enabled)

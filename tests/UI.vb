@@ -78,8 +78,8 @@ Module UI
     End Sub
 
     ' Answers the message boxes that the program shows from now on with the button of that
-    ' result, keeping their texts in Messages.
-    Sub Answer(ByVal result As DialogResult)
+    ' result, keeping their texts in Messages, until the timer returned is stopped.
+    Function Answer(ByVal result As DialogResult) As Windows.Forms.Timer
         Dim timer As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler timer.Tick,
             Sub()
@@ -92,7 +92,8 @@ Module UI
                 Next
             End Sub
         timer.Start()
-    End Sub
+        Return timer
+    End Function
 
     ' Answers the next file dialog with the path, or cancels it when the path is Nothing.
     Sub AnswerFile(ByVal dialog As FileDialog, ByVal path As String)

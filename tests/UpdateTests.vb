@@ -57,16 +57,25 @@ Public Class UpdateTests
     End Sub
 
     <Fact>
-    Sub ClosingWithUnsavedResultsAsksAndYesSavesThem()
+    Sub ClosingWithUnsavedResultsAsksAndYesSavesThemAndCancelLetsGo()
         Run(Sub()
                 Profiles("shop", CheckTests.Shop)
                 Dim main = MainWindow()
                 CheckTests.Check(main, "shop")
-                Answer(DialogResult.Yes)
+                Dim yes = Answer(DialogResult.Yes)
                 main.Close()
                 WaitFor(Function() main.IsDisposed)
                 Assert.Equal({"Are you sure you want to close the Rank Tracking module without saving first?"}, Messages)
                 Assert.Equal(CheckTests.Checked, ProfileTests.Lines("shop"))
+                ' Cancel cannot keep the window, which closes whatever is answered: it is let go unsaved.
+                yes.Stop()
+                Profiles("shop", CheckTests.Shop)
+                main = MainWindow()
+                CheckTests.Check(main, "shop")
+                Answer(DialogResult.Cancel)
+                main.Close()
+                WaitFor(Function() main.IsDisposed)
+                Assert.Equal(CheckTests.Shop, ProfileTests.Lines("shop"))
             End Sub)
     End Sub
 End Class

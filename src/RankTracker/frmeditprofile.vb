@@ -40,8 +40,8 @@ Public Class frmeditprofile
             End If
             For i As Integer = 0 To txtkeywords.Lines.Count - 1
                 Dim currentKeyword As String = Trim(txtkeywords.Lines(i).ToString)
-                ' Saving stops at the first blank line, so keywords after a gap are not written.
-                If currentKeyword = String.Empty Then Exit For
+                ' Blank lines are skipped, so keywords after a gap are still written.
+                If currentKeyword = String.Empty Then Continue For
                 Dim kG1 As Integer = 0, kG2 As Integer = 0, kY1 As Integer = 0, kY2 As Integer = 0, gM1 As Integer = 0, gM2 As Integer = 0
                 ' Figures come from cells 2, 3, 5, 6, 8 and 9 of the tracker row whose first cell
                 ' equals the trimmed keyword. The loop does not stop at a match, so with duplicate
@@ -201,7 +201,7 @@ Public Class frmeditprofile
         ElseIf g = "Malay" Then
             language = "lr=lang_ms"
         ElseIf g = "Latin American Spanish" Then
-            language = "lang_es-419"
+            language = "lr=lang_es-419"
         ElseIf g = "Serbian" Then
             language = "lr=lang_sr"
         ElseIf g = "Farsi (Persian)" Then
@@ -261,6 +261,7 @@ Public Class frmeditprofile
             Dim stream As Stream = response.GetResponseStream
             Dim sr As StreamReader = New StreamReader(stream)
             Dim line As String = sr.ReadToEnd
+            response.Close()
             Dim index As Integer
 
             ' IndexOf is case-sensitive. If "</title>" is missing, Left gets -1 and throws, which
@@ -270,8 +271,9 @@ Public Class frmeditprofile
             index = line.IndexOf("</title>")
             line = Microsoft.VisualBasic.Left(line, index)
             line = line.Replace("<title>", String.Empty)
+            ' A title holds no meta tag, so it is kept whole.
             index = line.IndexOf("<meta")
-            line = Microsoft.VisualBasic.Right(line, line.Length - index - 8)
+            If index <> -1 Then line = Microsoft.VisualBasic.Right(line, line.Length - index - 8)
             ' Each closing quote-and-bracket becomes a line break, so each tag's content lands on
             ' its own line.
             line = line.Replace(""">", vbNewLine)

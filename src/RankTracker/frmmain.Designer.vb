@@ -8,9 +8,8 @@ Partial Class frmmain
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If SaveButton.Enabled Then
             Dim sure As DialogResult = MessageBox.Show("Are you sure you want to close the Rank Tracking module without saving first?", "Warning!", MessageBoxButtons.YesNoCancel)
-            If sure = Windows.Forms.DialogResult.Cancel Then
-                Return
-            ElseIf sure = Windows.Forms.DialogResult.No Then
+            ' The window closes whatever is answered, so Cancel lets it go unsaved as No does.
+            If sure = Windows.Forms.DialogResult.Cancel Or sure = Windows.Forms.DialogResult.No Then
                 Try
                     If disposing AndAlso components IsNot Nothing Then
                         components.Dispose()

@@ -51,7 +51,7 @@ Public Class frmmain
 
     ''' <summary>
     ''' Queries the host in lastGoogle with language lastLanguage and num=100. The keyword is
-    ''' inserted into the query string as given. Returns absolute links with Google's own and
+    ''' escaped into the query string. Returns absolute links with Google's own and
     ''' translate links removed.
     ''' </summary>
     Function GoogleSearchAdvanced(ByVal whattosearchfor)
@@ -63,8 +63,9 @@ Public Class frmmain
 
         Dim gandu As String = "num=100"
 
-        Dim gtest As String = lastGoogle + "/search?q=" + whattosearchfor + "&hl=" + lastLanguage + "&" + gandu + "&ie=UTF-8"
+        Dim gtest As String = lastGoogle + "/search?q=" + Uri.EscapeDataString(whattosearchfor) + "&hl=" + lastLanguage + "&" + gandu + "&ie=UTF-8"
         Dim success = False
+        Dim tries = 0
         Do
             Try
 
@@ -104,7 +105,10 @@ Public Class frmmain
                 End If
                 success = True
             Catch
-                If seekG Then
+                ' A failed request is tried again, once for each proxy in the list: when those
+                ' tries are spent, or checking was stopped, the lookup ends with no results.
+                tries += 1
+                If seekG Or tries > proxyserver.Count Then
                     Dim error1 = New ArrayList
                     error1.Add("")
                     Return error1
@@ -131,7 +135,7 @@ Public Class frmmain
             If Microsoft.VisualBasic.Left(hrefresult, 1) <> "#" Then
                 If Microsoft.VisualBasic.Left(hrefresult, 1) = "/" Then
                     hrefresult = firsthost & hrefresult
-                ElseIf StrComp(Microsoft.VisualBasic.Left(hrefresult, 7), "http://", CompareMethod.Text) <> 0 Then
+                ElseIf StrComp(Microsoft.VisualBasic.Left(hrefresult, 4), "http", CompareMethod.Text) <> 0 Then
                     If StrComp(Microsoft.VisualBasic.Left(hrefresult, 3), "www", CompareMethod.Text) = 0 Then
                         hrefresult = "http://" & hrefresult
                     Else
@@ -176,11 +180,12 @@ Public Class frmmain
         Dim resultshtml As ArrayList
         Dim results As New ArrayList
 
-        Dim gtest As String = My.Settings.YahooSearchAddress + whattosearchfor + "&ei=UTF-8&n=100"
+        Dim gtest As String = My.Settings.YahooSearchAddress + Uri.EscapeDataString(whattosearchfor) + "&ei=UTF-8&n=100"
 
         Dim esh As New WebClient()
 
         Dim success = False
+        Dim tries = 0
         Do
             Try
 
@@ -199,7 +204,8 @@ Public Class frmmain
                 success = True
 
             Catch
-                If seekG Then
+                tries += 1
+                If seekG Or tries > proxyserver.Count Then
                     Dim error1 = New ArrayList
                     error1.Add("")
                     Return error1
@@ -256,8 +262,9 @@ Public Class frmmain
         Dim resultshtml As ArrayList
         Dim results As New ArrayList
 
-        Dim gtest As String = My.Settings.BingSearchAddress + whattosearchfor + "&ei=UTF-8&n=100"
+        Dim gtest As String = My.Settings.BingSearchAddress + Uri.EscapeDataString(whattosearchfor) + "&ei=UTF-8&n=100"
         Dim success = False
+        Dim tries = 0
         Do
             Try
 
@@ -290,7 +297,8 @@ Public Class frmmain
                 success = True
 
             Catch
-                If seekG Then
+                tries += 1
+                If seekG Or tries > proxyserver.Count Then
                     Dim error1 = New ArrayList
                     error1.Add("")
                     Return error1
@@ -311,7 +319,7 @@ Public Class frmmain
             If Microsoft.VisualBasic.Left(hrefresult, 1) <> "#" Then
                 If Microsoft.VisualBasic.Left(hrefresult, 1) = "/" Then
                     hrefresult = firsthost & hrefresult
-                ElseIf StrComp(Microsoft.VisualBasic.Left(hrefresult, 7), "http://", CompareMethod.Text) <> 0 Then
+                ElseIf StrComp(Microsoft.VisualBasic.Left(hrefresult, 4), "http", CompareMethod.Text) <> 0 Then
                     If StrComp(Microsoft.VisualBasic.Left(hrefresult, 3), "www", CompareMethod.Text) = 0 Then
                         hrefresult = "http://" & hrefresult
                     Else
@@ -470,9 +478,12 @@ Public Class frmmain
                 MsgBox("Choose a profile to check!")
             End If
         Else
-            ' Stopping sets seekG, so failed requests return at once instead of retrying, and
-            ' checkrank stops after its next tick.
+            ' Stopping sets seekG, so failed requests return at once instead of retrying, stops
+            ' the timer, and sets the button and Save back as the end of a check does.
             seekG = True
+            SearchTimer.Stop()
+            SaveButton.Enabled = True
+            StartButton.Text = "Start Checking"
         End If
     End Sub
 
@@ -928,14 +939,14 @@ Public Class frmmain
         Dim i As Integer = 0
         dg2.Rows(n).Cells(0).Value = "Keyword"
         dg2.Rows(n).Cells(1).Value = "Google realtime position"
-        dg2.Rows(n).Cells(2).Value = "Google top position"
-        dg2.Rows(n).Cells(3).Value = "Yahoo realtime position"
-        dg2.Rows(n).Cells(4).Value = "Yahoo top position"
-        dg2.Rows(n).Cells(5).Value = "Msn realtime position"
-        dg2.Rows(n).Cells(6).Value = "Msn top position"
-        dg2.Rows(n).Cells(7).Value = "Alexa Global Rank"
-        dg2.Rows(n).Cells(8).Value = "Yahoo Indexed"
-        dg2.Rows(n).Cells(9).Value = "Msn Indexed"
+        dg2.Rows(n).Cells(2).Value = "Google previous position"
+        dg2.Rows(n).Cells(3).Value = "Google top position"
+        dg2.Rows(n).Cells(4).Value = "Yahoo realtime position"
+        dg2.Rows(n).Cells(5).Value = "Yahoo previous position"
+        dg2.Rows(n).Cells(6).Value = "Yahoo top position"
+        dg2.Rows(n).Cells(7).Value = "Bing realtime position"
+        dg2.Rows(n).Cells(8).Value = "Bing previous position"
+        dg2.Rows(n).Cells(9).Value = "Bing top position"
         Try
             For i = 0 To ResultsGrid.Rows.Count - 1
                 n = dg2.Rows.Add()
@@ -953,7 +964,7 @@ Public Class frmmain
         Catch ex As Exception
 
         End Try
-        SaveDialog.ShowDialog()
+        If SaveDialog.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Return
         Dim path As String = SaveDialog.FileName
         If System.IO.File.Exists(path) Then
             System.IO.File.Delete(path)

@@ -22,11 +22,11 @@ Public Class frmnewprofile
     End Sub
 
     Private Sub ImportKeywordsButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportKeywordsButton.Click
-        FileDialog.ShowDialog()
+        If FileDialog.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Return
         Dim filename As String = FileDialog.FileName
         Dim text As String
 
-        ' A cancelled dialog leaves FileName empty as set in Load, so nothing is imported.
+        ' A cancelled dialog returns above, so the last file is not imported again.
         If System.IO.File.Exists(filename) = True Then
             Dim objReader As New System.IO.StreamReader(filename)
 
@@ -34,7 +34,7 @@ Public Class frmnewprofile
                 text = objReader.ReadLine()
                 If text IsNot Nothing Then
                     ' A newline is added only when text already exists, so an empty box does not
-                    ' get a blank first line that would stop the save loop.
+                    ' get a blank first line.
                     If KeywordsTextBox.Lines.Length > 0 Then
                         KeywordsTextBox.AppendText(Environment.NewLine & text)
                     Else
@@ -86,11 +86,11 @@ Public Class frmnewprofile
             End If
 
 
-            ' Saving stops at the first blank or whitespace-only line, so any keywords after a gap
-            ' are not written.
+            ' Blank or whitespace-only lines are skipped, so keywords after a gap are still
+            ' written.
             For i = 0 To (KeywordsTextBox.Lines.Count() - 1)
                 If Trim(KeywordsTextBox.Lines(i).ToString()) = String.Empty Then
-                    Exit For
+                    Continue For
                 End If
 
                 textWriter.WriteLine(KeywordsTextBox.Lines(i).ToString())
@@ -255,6 +255,7 @@ Public Class frmnewprofile
             Dim streamResponse As System.IO.Stream = myResponse.GetResponseStream()
             Dim myStreamReader As System.IO.StreamReader = New System.IO.StreamReader(streamResponse)
             Dim output As String = myStreamReader.ReadToEnd()
+            myResponse.Close()
             Dim location As Integer
             Dim keywords() As String
 
@@ -266,7 +267,7 @@ Public Class frmnewprofile
             output = Strings.Left(output, location)
             output = output.Replace("<li>", String.Empty)
             location = output.IndexOf("title=""")
-            output = Strings.Right(output, (output.Length - location - 8))
+            output = Strings.Right(output, (output.Length - location - 7))
             output = output.Replace(""">", vbNewLine)
 
             If KeywordsTextBox.Lines.Count() = 0 Then
