@@ -9,8 +9,8 @@ Partial Class frmmain
         If btnsave.Enabled = True Then
             Dim result As DialogResult
             result = MessageBox.Show("Do you want to save changes to the profile?", "Profile not saved!", MessageBoxButtons.YesNoCancel)
-            If result = DialogResult.Cancel Then
-            ElseIf result = DialogResult.No Then
+            ' The window closes whatever is answered, so Cancel lets it go unsaved as No does.
+            If result = DialogResult.Cancel Or result = DialogResult.No Then
                 Try
                     If disposing AndAlso components IsNot Nothing Then
                         components.Dispose()
@@ -327,7 +327,7 @@ Partial Class frmmain
         Me.WebBrowser1.Name = "WebBrowser1"
         Me.WebBrowser1.Size = New System.Drawing.Size(455, 495)
         Me.WebBrowser1.TabIndex = 41
-        Me.WebBrowser1.Url = New System.Uri("", System.UriKind.Absolute)
+        Me.WebBrowser1.Url = New System.Uri("about:blank", System.UriKind.Absolute)
         '
         'btneditprofile
         '

@@ -86,13 +86,14 @@ Public Class frmmain
 
 
         ' searchoptions is always empty here, so the URL ends with the hl parameter. The keyword
-        ' is joined into the query string without any encoding step.
-        Dim googleurl As String = google & ".com/search?q=" & whattosearchfor & "&num=100&hl=" & language & "" & searchoptions & ""
+        ' is escaped into the query string.
+        Dim googleurl As String = "http://www." & google & "/search?q=" & Uri.EscapeDataString(whattosearchfor) & "&num=100&hl=" & language & "" & searchoptions & ""
 
         connected = False
         ' Any exception is swallowed and the download is tried again at once, with a freshly
-        ' chosen proxy. The only way out besides success is scancompleted being True, which
-        ' returns a list holding one empty string.
+        ' chosen proxy, once for each proxy in the list. When those tries are spent, or
+        ' scancompleted is True, a list holding one empty string is returned.
+        Dim tries As Integer = 0
         Do
             Try
                 proxies = proxyserver.Count
@@ -122,6 +123,7 @@ Public Class frmmain
                     ' bare relative links.
                     host = "http://" & response.ResponseUri.Host.ToString
                     basehost = "http://" & response.ResponseUri.Host.ToString() & "/"
+                    response.Close()
 
                 Else
                     Dim request As System.Net.WebRequest = System.Net.WebRequest.Create(googleurl)
@@ -131,12 +133,14 @@ Public Class frmmain
                     downloadstring = myreader.ReadToEnd
                     host = "http://" & response.ResponseUri.Host.ToString
                     basehost = "http://" & response.ResponseUri.Host.ToString() & "/"
+                    response.Close()
 
                 End If
                 connected = True
             Catch
 
-                If scancompleted = True Then
+                tries += 1
+                If scancompleted = True Or tries > proxyserver.Count Then
                     Dim x As ArrayList = New ArrayList()
                     x.Add(String.Empty)
                     Return x
@@ -151,7 +155,7 @@ Public Class frmmain
         ' Removes the bold ellipsis markup before scanning, so it cannot appear inside an
         ' extracted value.
         downloadstring = downloadstring.Replace("<b>...</b>", String.Empty)
-        done = False
+        done = downloadstring.IndexOf("<h3") = -1
         ' Each pass finds the next "<h3", skips 8 characters past its start, and takes the text up
         ' to the next double quote as one link. For example, with "<h3" at index 100, the cut
         ' starts at 108. If the next quote is 20 characters further on, the link is those 20
@@ -162,6 +166,7 @@ Public Class frmmain
             downloadstring = titlestringcut
 
             Dim titlestringmargin As Integer = titlestringcut.IndexOf(ControlChars.Quote)
+            If titlestringmargin = -1 Then Exit Do
             titlestringcut = titlestringcut.Substring(0, titlestringmargin)
             ' The remaining page now starts at that closing quote, so the next IndexOf finds a
             ' later "<h3".
@@ -189,15 +194,15 @@ Public Class frmmain
         Loop
 
         Dim x1 As Integer
-        ' Keeps only links that contain "/intl/" and contain neither "/groups?" nor "/search?".
+        ' Keeps only links that contain none of "/intl/", "/groups?" and "/search?".
         ' VB's And evaluates every IndexOf call.
         For x1 = 0 To result.Count - 1
             Dim parse As String = result.Item(x1).ToString
-            If parse.IndexOf("/groups?") = -1 And parse.IndexOf("/search?") = -1 And parse.IndexOf("/intl/") <> -1 Then
+            If parse.IndexOf("/groups?") = -1 And parse.IndexOf("/search?") = -1 And parse.IndexOf("/intl/") = -1 Then
                 Dim stripposition As Integer
                 stripposition = parse.IndexOf("<")
                 If stripposition <> -1 Then
-                    parse = Microsoft.VisualBasic.Left(parse, stripposition - 1)
+                    parse = Microsoft.VisualBasic.Left(parse, stripposition)
                 End If
                 parsedresults.Add(parse)
             End If
@@ -213,7 +218,7 @@ Public Class frmmain
     ''' search, then filters the links.
     ''' </summary>
     Public Function YahooSearch(ByVal whattosearchfor)
-        Dim baseurl As String = "http://search.yahoo.com/search?p=" & whattosearchfor & "&n=100"
+        Dim baseurl As String = "http://search.yahoo.com/search?p=" & Uri.EscapeDataString(whattosearchfor) & "&n=100"
         Dim downloadstring As String
 
         Dim results As New ArrayList
@@ -227,6 +232,7 @@ Public Class frmmain
         Dim client As New System.Net.WebClient
 
         connected = False
+        Dim tries As Integer = 0
         Do
             Try
 
@@ -246,7 +252,8 @@ Public Class frmmain
                 connected = True
 
             Catch
-                If scancompleted = True Then
+                tries += 1
+                If scancompleted = True Or tries > proxyserver.Count Then
                     Dim x As ArrayList = New ArrayList()
                     x.Add(String.Empty)
                     Return x
@@ -255,7 +262,7 @@ Public Class frmmain
             End Try
         Loop Until connected = True
 
-        done = False
+        done = downloadstring.IndexOf("<h3><a") = -1
         Do Until done = True
             ' 6 is the length of "<h3><a", so the cut starts right after that text. The value then
             ' runs up to the next double quote.
@@ -264,6 +271,7 @@ Public Class frmmain
             downloadstring = titlestringcut
 
             Dim titlestringmargin As Integer = titlestringcut.IndexOf(ControlChars.Quote)
+            If titlestringmargin = -1 Then Exit Do
             titlestringcut = titlestringcut.Substring(0, titlestringmargin)
             downloadstring = downloadstring.Substring(titlestringmargin, downloadstring.Length - titlestringmargin)
 
@@ -276,7 +284,7 @@ Public Class frmmain
                 result.Add(titlestringcut)
             End If
 
-            If downloadstring.IndexOf("<h3") = -1 Then
+            If downloadstring.IndexOf("<h3><a") = -1 Then
                 done = True
             End If
 
@@ -286,9 +294,8 @@ Public Class frmmain
         For x1 = 0 To result.Count - 1
             Dim parse As String = result.Item(x1).ToString
 
-            ' Keeps only links that contain "/intl/" and contain none of "/search?", "/p?" or
-            ' "dir.yahoo.".
-            If parse.IndexOf("/search?") = -1 And parse.IndexOf("/p?") = -1 And parse.IndexOf("dir.yahoo.") = -1 And parse.IndexOf("/intl/") <> -1 Then
+            ' Keeps only links that contain none of "/intl/", "/search?", "/p?" and "dir.yahoo.".
+            If parse.IndexOf("/search?") = -1 And parse.IndexOf("/p?") = -1 And parse.IndexOf("dir.yahoo.") = -1 And parse.IndexOf("/intl/") = -1 Then
                 results.Add(result.Item(x1).ToString)
             End If
         Next
@@ -301,7 +308,7 @@ Public Class frmmain
     ''' and resolves relative links against the host that answered.
     ''' </summary>
     Public Function BingSearch(ByVal whattosearchfor)
-        Dim baseurl As String = "http://www.bing.com/search?q=" & whattosearchfor & "&first=1"
+        Dim baseurl As String = "http://www.bing.com/search?q=" & Uri.EscapeDataString(whattosearchfor) & "&first=1"
         Dim downloadstring As String
         Dim responsehost As String
         Dim host As String
@@ -313,6 +320,7 @@ Public Class frmmain
         Dim connected As Boolean
 
         connected = False
+        Dim tries As Integer = 0
         Do
             Try
                 Dim proxies As Integer
@@ -340,6 +348,7 @@ Public Class frmmain
                     downloadstring = myreader.ReadToEnd
                     host = "http://" & response.ResponseUri.Host.ToString
                     responsehost = "http://" & response.ResponseUri.Host.ToString() & "/"
+                    response.Close()
                 Else
                     Dim request As System.Net.WebRequest = System.Net.WebRequest.Create(baseurl)
                     Dim response As System.Net.WebResponse = request.GetResponse()
@@ -348,12 +357,14 @@ Public Class frmmain
                     downloadstring = myreader.ReadToEnd
                     host = "http://" & response.ResponseUri.Host.ToString
                     responsehost = "http://" & response.ResponseUri.Host.ToString() & "/"
+                    response.Close()
                 End If
 
                 connected = True
 
             Catch
-                If scancompleted = True Then
+                tries += 1
+                If scancompleted = True Or tries > proxyserver.Count Then
                     Dim x As ArrayList = New ArrayList()
                     x.Add(String.Empty)
                     Return x
@@ -363,7 +374,7 @@ Public Class frmmain
 
         Loop Until connected = True
 
-        done = False
+        done = downloadstring.IndexOf("<h3") = -1
 
         Do Until done = True
 
@@ -374,6 +385,7 @@ Public Class frmmain
             downloadstring = titlestringcut
 
             Dim titlestringmargin As Integer = titlestringcut.IndexOf(ControlChars.Quote)
+            If titlestringmargin = -1 Then Exit Do
             titlestringcut = titlestringcut.Substring(0, titlestringmargin)
             downloadstring = downloadstring.Substring(titlestringmargin, downloadstring.Length - titlestringmargin)
             ' Same resolution rules as the Google parser. responsehost plays the role that
@@ -400,9 +412,9 @@ Public Class frmmain
         Dim x1 As Integer
         For x1 = 0 To result.Count - 1
             Dim parse As String = result.Item(x1).ToString
-            ' Keeps only links that contain "/intl/" and contain none of "dir.bing", "go.bing",
-            ' "/search?" or "/news?".
-            If parse.IndexOf("dir.bing") = -1 And parse.IndexOf("go.bing") = -1 And parse.IndexOf("/search?") = -1 And parse.IndexOf("/news?") = -1 And parse.IndexOf("/intl/") <> -1 Then
+            ' Keeps only links that contain none of "/intl/", "dir.bing", "go.bing", "/search?"
+            ' and "/news?".
+            If parse.IndexOf("dir.bing") = -1 And parse.IndexOf("go.bing") = -1 And parse.IndexOf("/search?") = -1 And parse.IndexOf("/news?") = -1 And parse.IndexOf("/intl/") = -1 Then
                 results.Add(result.Item(x1).ToString)
 
             End If
@@ -430,7 +442,7 @@ Public Class frmmain
         Dim fi As IO.FileInfo
         For Each fi In aryFi
             Dim profile As String
-            profile = fi.ToString
+            profile = fi.Name
             profile = Microsoft.VisualBasic.Left(profile, profile.Length - 4)
             cbprofile.Items.Add(profile)
         Next
@@ -486,7 +498,7 @@ Public Class frmmain
                 Dim fi As IO.FileInfo
                 For Each fi In aryFi
                     Dim profile As String
-                    profile = fi.ToString
+                    profile = fi.Name
                     profile = Microsoft.VisualBasic.Left(profile, profile.Length - 4)
                     cbprofile.Items.Add(profile)
                 Next
@@ -498,9 +510,9 @@ Public Class frmmain
     End Sub
 
     ''' <summary>
-    ''' The button's text decides its action. With "Start", it checks that a profile is chosen, sets
+    ''' The button's text decides its action. With "Start", it checks that a profile is chosen, reloads it, sets
     ''' the delay range, resets the row counter and cancel flag, and starts the timer. With any
-    ''' other text, it sets the cancel flag and stops the timer.
+    ''' other text, it sets the cancel flag, stops the timer and sets the button and Save back.
     ''' </summary>
     Private Sub btnstartcheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnstartcheck.Click
         If btnstartcheck.Text = "Start" Then
@@ -508,6 +520,8 @@ Public Class frmmain
                 MsgBox("You have not currently selected a profile to run", MsgBoxStyle.OkOnly)
                 Exit Sub
             End If
+            ' Reloads the profile, so the keyword queue that the last scan emptied is full again.
+            cbprofile_SelectedIndexChanged(sender, New System.EventArgs)
 
             ' The text boxes hold seconds and are converted to milliseconds. With the defaults of
             ' 10 and 40, each interval falls between 10000 and 39999 ms. Convert.ToInt32 throws on
@@ -533,6 +547,8 @@ Public Class frmmain
         Else
             scancompleted = True
             tmrsearches.Stop()
+            btnsave.Enabled = True
+            btnstartcheck.Text = "Start"
         End If
     End Sub
 
@@ -935,12 +951,12 @@ Public Class frmmain
         End Select
         RankTracker.frmeditprofile.txtkeywords.Text = String.Empty
         Dim i As Integer
-        ' Writes the current contents of the keywords list, one per line.
-        For i = 0 To keywords.Count - 1
-            RankTracker.frmeditprofile.txtkeywords.AppendText(keywords.Item(i).ToString & vbCrLf)
+        ' Writes the grid's keywords, one per line, since a scan empties the keywords list.
+        For i = 0 To DataGridView1.RowCount - 2
+            RankTracker.frmeditprofile.txtkeywords.AppendText(DataGridView1.Rows(i).Cells(0).Value.ToString & vbCrLf)
         Next
         If RankTracker.frmeditprofile.txtkeywords.Text.Length > 0 Then
-            RankTracker.frmeditprofile.txtkeywords.Text = Microsoft.VisualBasic.Left(RankTracker.frmeditprofile.txtkeywords.Text, RankTracker.frmeditprofile.txtkeywords.Text.Length - 1)
+            RankTracker.frmeditprofile.txtkeywords.Text = Microsoft.VisualBasic.Left(RankTracker.frmeditprofile.txtkeywords.Text, RankTracker.frmeditprofile.txtkeywords.Text.Length - 2)
         End If
         RankTracker.frmeditprofile.Visible = True
         Me.Enabled = False
