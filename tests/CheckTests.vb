@@ -61,6 +61,7 @@ Public Class CheckTests
                         GetType(frmmain).GetField("seekG", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(main, True)
                     End Sub, Nothing, 15000, -1)
                 Check(main, "shop")
+                stopper.Dispose()
                 Assert.False(stopped)
                 Assert.Equal("running shoes|0|0|5|0|0|0|0|0|0", ProfileTests.Row(main, 0))
             End Sub)
