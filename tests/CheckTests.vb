@@ -58,7 +58,7 @@ Public Class CheckTests
                 Dim stopper As New System.Threading.Timer(
                     Sub()
                         stopped = True
-                        GetType(frmmain).GetField("seekG", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(main, True)
+                        GetType(frmmain).GetField("stopRequested", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(main, True)
                     End Sub, Nothing, 15000, -1)
                 Check(main, "shop")
                 stopper.Dispose()

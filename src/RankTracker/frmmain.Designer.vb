@@ -57,16 +57,16 @@ Partial Class frmmain
         Me.GoogleCurrentColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.GooglePreviousColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.GoogleTopColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.BingCurrentColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.BingPreviousColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.BingTopColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.YahooCurrentColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.YahooPreviousColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.YahooTopColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.BingCurrentColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.BingPreviousColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.BingTopColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ResultsNoteLabel = New System.Windows.Forms.Label()
-        Me.ClickTimeLabel = New System.Windows.Forms.Label()
-        Me.InfoLabel = New System.Windows.Forms.Label()
-        Me.ResultsLabel = New System.Windows.Forms.Label()
+        Me.GoogleLabel = New System.Windows.Forms.Label()
+        Me.YahooLabel = New System.Windows.Forms.Label()
+        Me.BingLabel = New System.Windows.Forms.Label()
         Me.StartButton = New System.Windows.Forms.Button()
         Me.MaxLabel = New System.Windows.Forms.Label()
         Me.MaxTextBox = New System.Windows.Forms.TextBox()
@@ -130,7 +130,7 @@ Partial Class frmmain
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.ResultsGrid.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.ResultsGrid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.KeywordColumn, Me.GoogleCurrentColumn, Me.GooglePreviousColumn, Me.GoogleTopColumn, Me.BingCurrentColumn, Me.BingPreviousColumn, Me.BingTopColumn, Me.YahooCurrentColumn, Me.YahooPreviousColumn, Me.YahooTopColumn})
+        Me.ResultsGrid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.KeywordColumn, Me.GoogleCurrentColumn, Me.GooglePreviousColumn, Me.GoogleTopColumn, Me.YahooCurrentColumn, Me.YahooPreviousColumn, Me.YahooTopColumn, Me.BingCurrentColumn, Me.BingPreviousColumn, Me.BingTopColumn})
         Me.ResultsGrid.Location = New System.Drawing.Point(16, 181)
         Me.ResultsGrid.Name = "DataGridView1"
         Me.ResultsGrid.Size = New System.Drawing.Size(596, 337)
@@ -159,24 +159,6 @@ Partial Class frmmain
         Me.GoogleTopColumn.Name = "GoogleTop"
         Me.GoogleTopColumn.Width = 50
         '
-        'BingCurrentColumn
-        '
-        Me.BingCurrentColumn.HeaderText = "Current"
-        Me.BingCurrentColumn.Name = "BingCur"
-        Me.BingCurrentColumn.Width = 50
-        '
-        'BingPreviousColumn
-        '
-        Me.BingPreviousColumn.HeaderText = "Prev"
-        Me.BingPreviousColumn.Name = "BingPrev"
-        Me.BingPreviousColumn.Width = 50
-        '
-        'BingTopColumn
-        '
-        Me.BingTopColumn.HeaderText = "Top"
-        Me.BingTopColumn.Name = "BingTop"
-        Me.BingTopColumn.Width = 50
-        '
         'YahooCurrentColumn
         '
         Me.YahooCurrentColumn.HeaderText = "Current"
@@ -195,6 +177,24 @@ Partial Class frmmain
         Me.YahooTopColumn.Name = "YahooTop"
         Me.YahooTopColumn.Width = 50
         '
+        'BingCurrentColumn
+        '
+        Me.BingCurrentColumn.HeaderText = "Current"
+        Me.BingCurrentColumn.Name = "BingCur"
+        Me.BingCurrentColumn.Width = 50
+        '
+        'BingPreviousColumn
+        '
+        Me.BingPreviousColumn.HeaderText = "Prev"
+        Me.BingPreviousColumn.Name = "BingPrev"
+        Me.BingPreviousColumn.Width = 50
+        '
+        'BingTopColumn
+        '
+        Me.BingTopColumn.HeaderText = "Top"
+        Me.BingTopColumn.Name = "BingTop"
+        Me.BingTopColumn.Width = 50
+        '
         'ResultsNoteLabel
         '
         Me.ResultsNoteLabel.AutoSize = True
@@ -203,41 +203,41 @@ Partial Class frmmain
         Me.ResultsNoteLabel.Size = New System.Drawing.Size(0, 13)
         Me.ResultsNoteLabel.TabIndex = 26
         '
-        'ClickTimeLabel
+        'GoogleLabel
         '
-        Me.ClickTimeLabel.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.GoogleLabel.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.ClickTimeLabel.AutoSize = True
-        Me.ClickTimeLabel.Location = New System.Drawing.Point(216, 165)
-        Me.ClickTimeLabel.Name = "Label3"
-        Me.ClickTimeLabel.Size = New System.Drawing.Size(41, 13)
-        Me.ClickTimeLabel.TabIndex = 27
-        Me.ClickTimeLabel.Text = "Google"
+        Me.GoogleLabel.AutoSize = True
+        Me.GoogleLabel.Location = New System.Drawing.Point(216, 165)
+        Me.GoogleLabel.Name = "Label3"
+        Me.GoogleLabel.Size = New System.Drawing.Size(41, 13)
+        Me.GoogleLabel.TabIndex = 27
+        Me.GoogleLabel.Text = "Google"
         '
-        'InfoLabel
+        'YahooLabel
         '
-        Me.InfoLabel.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.YahooLabel.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.InfoLabel.AutoSize = True
-        Me.InfoLabel.Location = New System.Drawing.Point(368, 165)
-        Me.InfoLabel.Name = "Label4"
-        Me.InfoLabel.Size = New System.Drawing.Size(38, 13)
-        Me.InfoLabel.TabIndex = 28
-        Me.InfoLabel.Text = "Yahoo"
+        Me.YahooLabel.AutoSize = True
+        Me.YahooLabel.Location = New System.Drawing.Point(368, 165)
+        Me.YahooLabel.Name = "Label4"
+        Me.YahooLabel.Size = New System.Drawing.Size(38, 13)
+        Me.YahooLabel.TabIndex = 28
+        Me.YahooLabel.Text = "Yahoo"
         '
-        'ResultsLabel
+        'BingLabel
         '
-        Me.ResultsLabel.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.BingLabel.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.ResultsLabel.AutoSize = True
-        Me.ResultsLabel.Location = New System.Drawing.Point(512, 165)
-        Me.ResultsLabel.Name = "Label5"
-        Me.ResultsLabel.Size = New System.Drawing.Size(28, 13)
-        Me.ResultsLabel.TabIndex = 29
-        Me.ResultsLabel.Text = "Bing"
+        Me.BingLabel.AutoSize = True
+        Me.BingLabel.Location = New System.Drawing.Point(512, 165)
+        Me.BingLabel.Name = "Label5"
+        Me.BingLabel.Size = New System.Drawing.Size(28, 13)
+        Me.BingLabel.TabIndex = 29
+        Me.BingLabel.Text = "Bing"
         '
         'StartButton
         '
@@ -386,9 +386,9 @@ Partial Class frmmain
         Me.Controls.Add(Me.MinTextBox)
         Me.Controls.Add(Me.IntervalLabel)
         Me.Controls.Add(Me.StartButton)
-        Me.Controls.Add(Me.ResultsLabel)
-        Me.Controls.Add(Me.InfoLabel)
-        Me.Controls.Add(Me.ClickTimeLabel)
+        Me.Controls.Add(Me.BingLabel)
+        Me.Controls.Add(Me.YahooLabel)
+        Me.Controls.Add(Me.GoogleLabel)
         Me.Controls.Add(Me.ResultsNoteLabel)
         Me.Controls.Add(Me.ResultsGrid)
         Me.Controls.Add(Me.SaveButton)
@@ -411,9 +411,9 @@ Partial Class frmmain
     Friend WithEvents SaveButton As System.Windows.Forms.Button
     Friend WithEvents ResultsGrid As System.Windows.Forms.DataGridView
     Friend WithEvents ResultsNoteLabel As System.Windows.Forms.Label
-    Friend WithEvents ClickTimeLabel As System.Windows.Forms.Label
-    Friend WithEvents InfoLabel As System.Windows.Forms.Label
-    Friend WithEvents ResultsLabel As System.Windows.Forms.Label
+    Friend WithEvents GoogleLabel As System.Windows.Forms.Label
+    Friend WithEvents YahooLabel As System.Windows.Forms.Label
+    Friend WithEvents BingLabel As System.Windows.Forms.Label
     Friend WithEvents StartButton As System.Windows.Forms.Button
     Friend WithEvents MaxLabel As System.Windows.Forms.Label
     Friend WithEvents MaxTextBox As System.Windows.Forms.TextBox
@@ -428,12 +428,12 @@ Partial Class frmmain
     Friend WithEvents GoogleCurrentColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents GooglePreviousColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents GoogleTopColumn As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents BingCurrentColumn As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents BingPreviousColumn As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents BingTopColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents YahooCurrentColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents YahooPreviousColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents YahooTopColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BingCurrentColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BingPreviousColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BingTopColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents StatusBar As System.Windows.Forms.StatusStrip
     Friend WithEvents StatusMessage As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents BrowserView As System.Windows.Forms.WebBrowser

@@ -5,7 +5,7 @@ Namespace RankTracker
 Public Class frmmain
 
     Dim appVersion As Integer = 120
-    Dim delay As Integer
+    Dim requestTimeout As Integer
     ''' <summary>
     ''' Filled together with proxyport. Entry i of each list forms one proxy.
     ''' </summary>
@@ -15,13 +15,13 @@ Public Class frmmain
     ''' The keywords still to be checked, in grid row order. checkrank removes the front one each
     ''' tick.
     ''' </summary>
-    Dim keywords2 As New ArrayList
+    Dim keywords As New ArrayList
 
-    Dim delayRank As Boolean
+    Dim exactMatch As Boolean
     ''' <summary>
     ''' Index of the grid row the next tick fills.
     ''' </summary>
-    Dim keywordRank As Integer
+    Dim keywordRow As Integer
     ''' <summary>
     ''' Both values are in milliseconds and set when checking starts.
     ''' </summary>
@@ -32,13 +32,13 @@ Public Class frmmain
     ''' <summary>
     ''' Holds the profile's first line, the site address matched against results.
     ''' </summary>
-    Dim lastKeyword As String
+    Dim lastWebsite As String
     Dim lastGoogle As String
     Dim lastLanguage As String
     ''' <summary>
     ''' Set when checking is stopped. Failed requests then return at once instead of retrying.
     ''' </summary>
-    Dim seekG As Boolean
+    Dim stopRequested As Boolean
 
     ''' <summary>
     ''' A new Random is made on every call. Next treats Max as exclusive, so (2000, 5000) returns
@@ -61,9 +61,9 @@ Public Class frmmain
         Dim resultshtml As ArrayList
         Dim results As New ArrayList
 
-        Dim gandu As String = "num=100"
+        Dim resultsPerPage As String = "num=100"
 
-        Dim gtest As String = lastGoogle + "/search?q=" + Uri.EscapeDataString(whattosearchfor) + "&hl=" + lastLanguage + "&" + gandu + "&ie=UTF-8"
+        Dim searchAddress As String = lastGoogle + "/search?q=" + Uri.EscapeDataString(whattosearchfor) + "&hl=" + lastLanguage + "&" + resultsPerPage + "&ie=UTF-8"
         Dim success = False
         Dim tries = 0
         Do
@@ -76,13 +76,13 @@ Public Class frmmain
                 ' is used.
                 usedproxy = CInt(Math.Floor(Rnd() * totalproxy))
                 If totalproxy <> 0 Then
-                    Dim webRequest As WebRequest = WebRequest.Create(gtest)
+                    Dim webRequest As WebRequest = WebRequest.Create(searchAddress)
                     ' proxyserver and proxyport are matched by index, so both lists must have the
                     ' same length and order.
-                    Dim p As New WebProxy(CType(proxyserver.Item(usedproxy).ToString, String), Convert.ToInt32(proxyport.Item(usedproxy)))
+                    Dim p As New WebProxy(proxyserver.Item(usedproxy).ToString, Convert.ToInt32(proxyport.Item(usedproxy)))
                     ' The 50000 ms timeout set at load applies only to proxied requests. Direct
                     ' requests keep the WebRequest default.
-                    webRequest.Timeout = delay
+                    webRequest.Timeout = requestTimeout
                     webRequest.Proxy = p
                     Dim webResponse As WebResponse = webRequest.GetResponse
                     Dim stream As System.IO.Stream = webResponse.GetResponseStream()
@@ -94,7 +94,7 @@ Public Class frmmain
                     lasthost = "http://" & webResponse.ResponseUri.Host.ToString & "/"
                     webResponse.Close()
                 Else
-                    Dim webRequest As WebRequest = WebRequest.Create(gtest)
+                    Dim webRequest As WebRequest = WebRequest.Create(searchAddress)
                     Dim webResponse As WebResponse = webRequest.GetResponse
                     Dim stream As System.IO.Stream = webResponse.GetResponseStream()
                     Dim streamReader As StreamReader = New StreamReader(stream)
@@ -108,7 +108,7 @@ Public Class frmmain
                 ' A failed request is tried again, once for each proxy in the list: when those
                 ' tries are spent, or checking was stopped, the lookup ends with no results.
                 tries += 1
-                If seekG Or tries > proxyserver.Count Then
+                If stopRequested Or tries > proxyserver.Count Then
                     Dim error1 = New ArrayList
                     error1.Add("")
                     Return error1
@@ -180,9 +180,9 @@ Public Class frmmain
         Dim resultshtml As ArrayList
         Dim results As New ArrayList
 
-        Dim gtest As String = My.Settings.YahooSearchAddress + Uri.EscapeDataString(whattosearchfor) + "&ei=UTF-8&n=100"
+        Dim searchAddress As String = My.Settings.YahooSearchAddress + Uri.EscapeDataString(whattosearchfor) + "&ei=UTF-8&n=100"
 
-        Dim esh As New WebClient()
+        Dim client As New WebClient()
 
         Dim success = False
         Dim tries = 0
@@ -194,18 +194,18 @@ Public Class frmmain
                 usedproxy = CInt(Math.Floor(Rnd() * totalproxy))
 
                 If totalproxy <> 0 Then
-                    Dim p As New WebProxy(CType(proxyserver.Item(usedproxy).ToString, String), Convert.ToInt32(proxyport.Item(usedproxy)))
-                    esh.Proxy = p
-                    search = esh.DownloadString(gtest)
+                    Dim p As New WebProxy(proxyserver.Item(usedproxy).ToString, Convert.ToInt32(proxyport.Item(usedproxy)))
+                    client.Proxy = p
+                    search = client.DownloadString(searchAddress)
                 Else
-                    search = esh.DownloadString(gtest)
+                    search = client.DownloadString(searchAddress)
                 End If
 
                 success = True
 
             Catch
                 tries += 1
-                If seekG Or tries > proxyserver.Count Then
+                If stopRequested Or tries > proxyserver.Count Then
                     Dim error1 = New ArrayList
                     error1.Add("")
                     Return error1
@@ -262,7 +262,7 @@ Public Class frmmain
         Dim resultshtml As ArrayList
         Dim results As New ArrayList
 
-        Dim gtest As String = My.Settings.BingSearchAddress + Uri.EscapeDataString(whattosearchfor) + "&ei=UTF-8&n=100"
+        Dim searchAddress As String = My.Settings.BingSearchAddress + Uri.EscapeDataString(whattosearchfor) + "&ei=UTF-8&n=100"
         Dim success = False
         Dim tries = 0
         Do
@@ -272,9 +272,9 @@ Public Class frmmain
                 Dim totalproxy = proxyserver.Count
                 usedproxy = CInt(Math.Floor(Rnd() * totalproxy))
                 If totalproxy <> 0 Then
-                    Dim webRequest As WebRequest = WebRequest.Create(gtest)
-                    Dim p As New WebProxy(CType(proxyserver.Item(usedproxy).ToString, String), Convert.ToInt32(proxyport.Item(usedproxy)))
-                    webRequest.Timeout = delay
+                    Dim webRequest As WebRequest = WebRequest.Create(searchAddress)
+                    Dim p As New WebProxy(proxyserver.Item(usedproxy).ToString, Convert.ToInt32(proxyport.Item(usedproxy)))
+                    webRequest.Timeout = requestTimeout
                     webRequest.Proxy = p
                     Dim webResponse As WebResponse = webRequest.GetResponse
                     Dim stream As System.IO.Stream = webResponse.GetResponseStream()
@@ -284,7 +284,7 @@ Public Class frmmain
                     lasthost = "http://" & webResponse.ResponseUri.Host.ToString & "/"
                     webResponse.Close()
                 Else
-                    Dim webRequest As WebRequest = WebRequest.Create(gtest)
+                    Dim webRequest As WebRequest = WebRequest.Create(searchAddress)
                     Dim webResponse As WebResponse = webRequest.GetResponse
                     Dim stream As System.IO.Stream = webResponse.GetResponseStream()
                     Dim streamReader As StreamReader = New StreamReader(stream)
@@ -298,7 +298,7 @@ Public Class frmmain
 
             Catch
                 tries += 1
-                If seekG Or tries > proxyserver.Count Then
+                If stopRequested Or tries > proxyserver.Count Then
                     Dim error1 = New ArrayList
                     error1.Add("")
                     Return error1
@@ -390,16 +390,16 @@ Public Class frmmain
     Private Sub frmmain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim dirs As String = My.Application.Info.DirectoryPath + "\projects\"
         Dim filesInSelectBox As New System.IO.DirectoryInfo(dirs)
-        Dim trial As FileInfo() = filesInSelectBox.GetFiles("*.ini")
+        Dim profileFiles As FileInfo() = filesInSelectBox.GetFiles("*.ini")
 
-        For Each tempfile As FileInfo In trial
+        For Each tempfile As FileInfo In profileFiles
             Dim profilename As String = tempfile.Name
             profilename = Microsoft.VisualBasic.Left(profilename, profilename.Length - 4)
             Me.ProfileComboBox.Items.Add(profilename)
         Next
 
         'DELAY PROXY
-        delay = 50000
+        requestTimeout = 50000
 
         ' With an interval of 1000 ms the update check runs about one second after load. It stops
         ' itself, so it runs only once.
@@ -437,9 +437,9 @@ Public Class frmmain
                         ProfileComboBox.Items.Clear()
                         Dim dirs As String = My.Application.Info.DirectoryPath + "\projects\"
                         Dim filesInSelectBox As New System.IO.DirectoryInfo(dirs)
-                        Dim trial As FileInfo() = filesInSelectBox.GetFiles("*.ini")
+                        Dim profileFiles As FileInfo() = filesInSelectBox.GetFiles("*.ini")
 
-                        For Each tempfile As FileInfo In trial
+                        For Each tempfile As FileInfo In profileFiles
                             Dim profilename As String = tempfile.Name
                             profilename = Microsoft.VisualBasic.Left(profilename, profilename.Length - 4)
                             Me.ProfileComboBox.Items.Add(profilename)
@@ -471,16 +471,16 @@ Public Class frmmain
                 End If
                 StatusMessage.Text = "Starting check..."
                 StartButton.Text = "Stop Checking"
-                keywordRank = 0
-                seekG = False
+                keywordRow = 0
+                stopRequested = False
                 SearchTimer.Start()
             Else
                 MsgBox("Choose a profile to check!")
             End If
         Else
-            ' Stopping sets seekG, so failed requests return at once instead of retrying, stops
-            ' the timer, and sets the button and Save back as the end of a check does.
-            seekG = True
+            ' Stopping sets stopRequested, so failed requests return at once instead of retrying,
+            ' stops the timer, and sets the button and Save back as the end of a check does.
+            stopRequested = True
             SearchTimer.Stop()
             SaveButton.Enabled = True
             StartButton.Text = "Start Checking"
@@ -488,7 +488,7 @@ Public Class frmmain
     End Sub
 
     ''' <summary>
-    ''' Handles one keyword per tick. The front of keywords2 belongs to grid row keywordRank,
+    ''' Handles one keyword per tick. The front of keywords belongs to grid row keywordRow,
     ''' because both are filled in file order and each tick removes one keyword and moves one row
     ''' forward. The three lookups run synchronously on the UI thread, so the form does not respond
     ''' until they return.
@@ -503,9 +503,9 @@ Public Class frmmain
         Dim rankY As Integer = 0
         Dim rankB As Integer = 0
 
-        ' A profile with no keyword rows leaves keywords2 empty, and this line throws on the first
+        ' A profile with no keyword rows leaves keywords empty, and this line throws on the first
         ' tick.
-        keyword = keywords2.Item(0).ToString
+        keyword = keywords.Item(0).ToString
 
         resultG = GoogleSearchAdvanced(keyword)
         resultY = YahooSearch(keyword)
@@ -521,25 +521,25 @@ Public Class frmmain
             ' True needs the whole result URL to equal the target address. False counts any result
             ' that contains it. The rank is the 1-based position in the filtered list, and 0 means
             ' the site was not found.
-            If delayRank = True Then
-                If thissite = lastKeyword Then
+            If exactMatch = True Then
+                If thissite = lastWebsite Then
                     rankG = i + 1
                     Exit For
                 End If
             Else
-                If thissite.IndexOf(lastKeyword) <> -1 Then
+                If thissite.IndexOf(lastWebsite) <> -1 Then
                     rankG = i + 1
                     Exit For
                 End If
             End If
         Next
-        ResultsGrid.Rows(keywordRank).Cells(1).Value = rankG
+        ResultsGrid.Rows(keywordRow).Cells(1).Value = rankG
 
         ' The top position keeps the lowest non-zero rank. A stored 0 means never found and is
         ' always replaced. Best 7 with new 3 gives 3, best 7 with new 0 stays 7, and best 0 with
         ' new 0 stays 0.
-        If (rankG <> 0 And rankG < CInt(ResultsGrid.Rows(keywordRank).Cells(3).Value)) Or (CInt(ResultsGrid.Rows(keywordRank).Cells(3).Value) = 0) Then
-            ResultsGrid.Rows(keywordRank).Cells(3).Value = rankG
+        If (rankG <> 0 And rankG < CInt(ResultsGrid.Rows(keywordRow).Cells(3).Value)) Or (CInt(ResultsGrid.Rows(keywordRow).Cells(3).Value) = 0) Then
+            ResultsGrid.Rows(keywordRow).Cells(3).Value = rankG
         End If
 
         For i As Integer = 0 To resultY.Count - 1
@@ -547,13 +547,13 @@ Public Class frmmain
             If Not (Microsoft.VisualBasic.Right(thissite, 1) = "/") And thissite.IndexOf("htt/") = -1 And thissite.IndexOf("files") = -1 And Not (Microsoft.VisualBasic.Right(thissite, 4) = ".doc") And Not (Microsoft.VisualBasic.Right(thissite, 5) = ".docx") And Not (Microsoft.VisualBasic.Right(thissite, 4) = ".pdf") And Not (Microsoft.VisualBasic.Right(thissite, 4) = ".ppt") Then
                 thissite = thissite & "/"
             End If
-            If delayRank = True Then
-                If thissite = lastKeyword Then
+            If exactMatch = True Then
+                If thissite = lastWebsite Then
                     rankY = i + 1
                     Exit For
                 End If
             Else
-                If thissite.IndexOf(lastKeyword) <> -1 Then
+                If thissite.IndexOf(lastWebsite) <> -1 Then
                     rankY = i + 1
                     Exit For
                 End If
@@ -561,10 +561,10 @@ Public Class frmmain
         Next
         ' Yahoo positions go to cells 4 and 6 and Bing positions to cells 7 and 9. Save and load
         ' use the same order, so a change here has to be made in all three places.
-        ResultsGrid.Rows(keywordRank).Cells(4).Value = rankY
+        ResultsGrid.Rows(keywordRow).Cells(4).Value = rankY
 
-        If (rankY <> 0 And rankY < CInt(ResultsGrid.Rows(keywordRank).Cells(6).Value)) Or (CInt(ResultsGrid.Rows(keywordRank).Cells(6).Value) = 0) Then
-            ResultsGrid.Rows(keywordRank).Cells(6).Value = rankY
+        If (rankY <> 0 And rankY < CInt(ResultsGrid.Rows(keywordRow).Cells(6).Value)) Or (CInt(ResultsGrid.Rows(keywordRow).Cells(6).Value) = 0) Then
+            ResultsGrid.Rows(keywordRow).Cells(6).Value = rankY
         End If
 
         For i As Integer = 0 To resultB.Count - 1
@@ -572,33 +572,33 @@ Public Class frmmain
             If Not (Microsoft.VisualBasic.Right(thissite, 1) = "/") And thissite.IndexOf("htt/") = -1 And thissite.IndexOf("files") = -1 And Not (Microsoft.VisualBasic.Right(thissite, 4) = ".doc") And Not (Microsoft.VisualBasic.Right(thissite, 5) = ".docx") And Not (Microsoft.VisualBasic.Right(thissite, 4) = ".pdf") And Not (Microsoft.VisualBasic.Right(thissite, 4) = ".ppt") Then
                 thissite = thissite & "/"
             End If
-            If delayRank = True Then
-                If thissite = lastKeyword Then
+            If exactMatch = True Then
+                If thissite = lastWebsite Then
                     rankB = i + 1
                     Exit For
                 End If
             Else
-                If thissite.IndexOf(lastKeyword) <> -1 Then
+                If thissite.IndexOf(lastWebsite) <> -1 Then
                     rankB = i + 1
                     Exit For
                 End If
             End If
         Next
-        ResultsGrid.Rows(keywordRank).Cells(7).Value = rankB
+        ResultsGrid.Rows(keywordRow).Cells(7).Value = rankB
 
-        If (rankB <> 0 And rankB < CInt(ResultsGrid.Rows(keywordRank).Cells(9).Value)) Or (CInt(ResultsGrid.Rows(keywordRank).Cells(9).Value) = 0) Then
-            ResultsGrid.Rows(keywordRank).Cells(9).Value = rankB
+        If (rankB <> 0 And rankB < CInt(ResultsGrid.Rows(keywordRow).Cells(9).Value)) Or (CInt(ResultsGrid.Rows(keywordRow).Cells(9).Value) = 0) Then
+            ResultsGrid.Rows(keywordRow).Cells(9).Value = rankB
         End If
-        keywords2.RemoveAt(0)
+        keywords.RemoveAt(0)
 
         ' The first tick uses the timer's default interval of 100 ms. Later ticks wait a random
         ' time in [MinDelayRank, MaxDelayRank). Min above Max makes GetRandom throw.
         SearchTimer.Interval = GetRandom(MinDelayRank, MaxDelayRank)
-        keywordRank = keywordRank + 1
+        keywordRow = keywordRow + 1
         StatusMessage.Text = "How would you like to look today?"
         ' Checking stops when the queue is empty or a stop was requested. The Save button is
         ' enabled so the new results are marked as unsaved.
-        If keywords2.Count = 0 Or seekG Then
+        If keywords.Count = 0 Or stopRequested Then
             SaveButton.Enabled = True
             StartButton.Text = "Start Checking"
             StatusMessage.Text = "Done checking!"
@@ -619,12 +619,12 @@ Public Class frmmain
             Dim saver As String = My.Application.Info.DirectoryPath + "\projects\" + oldProfile + ".ini"
             System.IO.File.Delete(saver)
             Dim fs As New StreamWriter(saver)
-            ' lastKeyword already carries the slash added at load, so the normalized form is what
+            ' lastWebsite already carries the slash added at load, so the normalized form is what
             ' gets saved.
-            fs.WriteLine(lastKeyword)
+            fs.WriteLine(lastWebsite)
             fs.WriteLine(lastGoogle)
             fs.WriteLine(lastLanguage)
-            If Not delayRank Then
+            If Not exactMatch Then
                 fs.WriteLine("False")
             Else
                 fs.WriteLine("True")
@@ -671,25 +671,25 @@ Public Class frmmain
                 Return
             End If
         End If
-        keywords2.Clear()
+        keywords.Clear()
         ResultsGrid.Rows.Clear()
         oldProfile = ProfileComboBox.Text
         Dim foundproject As String = My.Application.Info.DirectoryPath + "\projects\" + ProfileComboBox.Text + ".ini"
         If System.IO.File.Exists(foundproject) Then
             Dim reader As System.IO.TextReader = New StreamReader(foundproject)
-            lastKeyword = reader.ReadLine
-            If Not (Microsoft.VisualBasic.Right(lastKeyword, 1) = "/") And lastKeyword.IndexOf("htt/") = -1 And lastKeyword.IndexOf("files") = -1 And Not (Microsoft.VisualBasic.Right(lastKeyword, 4) = ".doc") And Not (Microsoft.VisualBasic.Right(lastKeyword, 5) = ".docx") And Not (Microsoft.VisualBasic.Right(lastKeyword, 4) = ".pdf") And Not (Microsoft.VisualBasic.Right(lastKeyword, 4) = ".ppt") Then
-                lastKeyword = lastKeyword & "/"
+            lastWebsite = reader.ReadLine
+            If Not (Microsoft.VisualBasic.Right(lastWebsite, 1) = "/") And lastWebsite.IndexOf("htt/") = -1 And lastWebsite.IndexOf("files") = -1 And Not (Microsoft.VisualBasic.Right(lastWebsite, 4) = ".doc") And Not (Microsoft.VisualBasic.Right(lastWebsite, 5) = ".docx") And Not (Microsoft.VisualBasic.Right(lastWebsite, 4) = ".pdf") And Not (Microsoft.VisualBasic.Right(lastWebsite, 4) = ".ppt") Then
+                lastWebsite = lastWebsite & "/"
             End If
             lastGoogle = reader.ReadLine
             lastLanguage = reader.ReadLine
-            Dim waay As String = reader.ReadLine
+            Dim exactMatchLine As String = reader.ReadLine
             ' Only the exact text "False" selects substring matching. Anything else, including a
             ' missing line, selects exact matching.
-            If waay = "False" Then
-                delayRank = False
+            If exactMatchLine = "False" Then
+                exactMatch = False
             Else
-                delayRank = True
+                exactMatch = True
             End If
 
             ' Reads records of seven lines until a keyword line is Nothing at end of file. A
@@ -705,7 +705,7 @@ Public Class frmmain
                 Dim yahooTop As String = reader.ReadLine
                 Dim bingPrev As String = reader.ReadLine
                 Dim bingTop As String = reader.ReadLine
-                keywords2.Add(keywordLine)
+                keywords.Add(keywordLine)
                 Dim n As Integer 'insert in the datagrid
                 n = ResultsGrid.Rows.Add()
 
@@ -740,13 +740,13 @@ Public Class frmmain
             MsgBox("Choose a profile to delete!")
         Else
             frmeditprofile.txtprofilename.Text = ProfileComboBox.Text
-            frmeditprofile.txtwebsite.Text = lastKeyword
-            frmeditprofile.chkdomain.Checked = delayRank
+            frmeditprofile.txtwebsite.Text = lastWebsite
+            frmeditprofile.chkdomain.Checked = exactMatch
             frmeditprofile.google = lastGoogle
             frmeditprofile.language = lastLanguage
             Dim searchgoogle As String
-            Dim ChosenIndice As Integer = lastGoogle.IndexOf("google.")
-            searchgoogle = Microsoft.VisualBasic.Right(lastGoogle, lastGoogle.Length - ChosenIndice)
+            Dim googleIndex As Integer = lastGoogle.IndexOf("google.")
+            searchgoogle = Microsoft.VisualBasic.Right(lastGoogle, lastGoogle.Length - googleIndex)
             For i = 0 To frmeditprofile.cblocal.Items.Count - 1
                 If frmeditprofile.cblocal.Items(i).ToString.IndexOf(searchgoogle) <> -1 Then
                     frmeditprofile.cblocal.Text = frmeditprofile.cblocal.Items(i).ToString
@@ -868,7 +868,7 @@ Public Class frmmain
                     frmeditprofile.cblanguage.Text = "Filipino"
             End Select
             frmeditprofile.txtkeywords.Text = ""
-            ' The grid's rows, since a check empties keywords2. RowCount - 2 skips the new-row placeholder.
+            ' The grid's rows, since a check empties keywords. RowCount - 2 skips the new-row placeholder.
             For i = 0 To ResultsGrid.RowCount - 2
                 frmeditprofile.txtkeywords.AppendText(ResultsGrid.Rows(i).Cells(0).Value.ToString + vbCrLf)
             Next
@@ -885,10 +885,9 @@ Public Class frmmain
     ''' field. A Nothing cell is written as an empty field. A row "shoes", 3, 5 with a tab delimiter
     ''' becomes "shoes&lt;tab&gt;3&lt;tab&gt;5".
     ''' </summary>
-    Private Sub exporterdatagrid(ByVal path As String, ByVal grid As DataGridView, ByVal header As Boolean, ByVal delimiterer As String)
+    Private Sub exporterdatagrid(ByVal path As String, ByVal grid As DataGridView, ByVal header As Boolean, ByVal delimiter As String)
         Dim writerg As System.IO.StreamWriter
         writerg = System.IO.File.CreateText(path)
-        Dim delimiter As String = delimiterer
         Dim colCount As Integer = grid.Columns.Count - 1
         Dim line As String = String.Empty
         If header Then
@@ -983,15 +982,15 @@ Public Class frmmain
     Private Sub updatechecker(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateTimer.Tick
         UpdateTimer.Stop()
         Try
-            Dim strFileSize As String
-            Dim strFilename As String = "http://updates.example/main/php/version.php"
-            Dim req As System.Net.HttpWebRequest = System.Net.WebRequest.Create(strFilename)
+            Dim versionText As String
+            Dim versionAddress As String = "http://updates.example/main/php/version.php"
+            Dim req As System.Net.HttpWebRequest = System.Net.WebRequest.Create(versionAddress)
             Dim res As Net.WebResponse = req.GetResponse
-            Dim WRFM As IO.Stream = res.GetResponseStream
-            Dim oSR As New System.IO.StreamReader(WRFM)
-            strFileSize = oSR.ReadToEnd()
-            Dim toint As Integer = CInt(strFileSize)
-            If toint > appVersion Then
+            Dim stream As IO.Stream = res.GetResponseStream
+            Dim reader As New System.IO.StreamReader(stream)
+            versionText = reader.ReadToEnd()
+            Dim latestVersion As Integer = CInt(versionText)
+            If latestVersion > appVersion Then
                 Dim sure As MsgBoxResult
                 sure = MsgBox("Found a newer version of Synolio. Please save all data and click yes.", MsgBoxStyle.YesNo, "Warning - version check")
                 If sure = MsgBoxResult.Yes Then
@@ -1005,7 +1004,7 @@ Public Class frmmain
                     End If
                 End If
             End If
-        Catch exceptiona As Exception
+        Catch ex As Exception
 
         End Try
     End Sub
