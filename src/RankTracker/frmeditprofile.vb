@@ -25,8 +25,8 @@ Public Class frmeditprofile
         File.Delete(profFile)
         Try
             ' File layout: website, gl line, lr line, then True or False for exact domain match. After
-            ' that come seven lines per keyword: the keyword, then kG1, kG2, gM1, gM2, kY1 and
-            ' kY2. Any reader of the file must follow this order.
+            ' that come seven lines per keyword: the keyword, then googlePrev, googleTop, yahooPrev,
+            ' yahooTop, bingPrev and bingTop. Any reader of the file must follow this order.
             Dim sw As New StreamWriter(profFile)
             sw.WriteLine(txtwebsite.Text)
             ' google and language are set only when a selection changes. Until then they are
@@ -42,27 +42,27 @@ Public Class frmeditprofile
                 Dim currentKeyword As String = Trim(txtkeywords.Lines(i).ToString)
                 ' Blank lines are skipped, so keywords after a gap are still written.
                 If currentKeyword = String.Empty Then Continue For
-                Dim kG1 As Integer = 0, kG2 As Integer = 0, kY1 As Integer = 0, kY2 As Integer = 0, gM1 As Integer = 0, gM2 As Integer = 0
+                Dim googlePrev As Integer = 0, googleTop As Integer = 0, bingPrev As Integer = 0, bingTop As Integer = 0, yahooPrev As Integer = 0, yahooTop As Integer = 0
                 ' Figures come from cells 2, 3, 5, 6, 8 and 9 of the tracker row whose first cell
                 ' equals the trimmed keyword. The loop does not stop at a match, so with duplicate
                 ' rows the last one wins. A keyword with no row gets zeros.
                 For j As Integer = 0 To frmmain.ResultsGrid.Rows.Count - 1
                     If currentKeyword = frmmain.ResultsGrid.Rows(j).Cells(0).Value Then
-                        kG1 = frmmain.ResultsGrid.Rows(j).Cells(2).Value
-                        kG2 = frmmain.ResultsGrid.Rows(j).Cells(3).Value
-                        gM1 = frmmain.ResultsGrid.Rows(j).Cells(5).Value
-                        gM2 = frmmain.ResultsGrid.Rows(j).Cells(6).Value
-                        kY1 = frmmain.ResultsGrid.Rows(j).Cells(8).Value
-                        kY2 = frmmain.ResultsGrid.Rows(j).Cells(9).Value
+                        googlePrev = frmmain.ResultsGrid.Rows(j).Cells(2).Value
+                        googleTop = frmmain.ResultsGrid.Rows(j).Cells(3).Value
+                        yahooPrev = frmmain.ResultsGrid.Rows(j).Cells(5).Value
+                        yahooTop = frmmain.ResultsGrid.Rows(j).Cells(6).Value
+                        bingPrev = frmmain.ResultsGrid.Rows(j).Cells(8).Value
+                        bingTop = frmmain.ResultsGrid.Rows(j).Cells(9).Value
                     End If
                 Next
                 sw.WriteLine(txtkeywords.Lines(i).ToString)
-                sw.WriteLine(kG1)
-                sw.WriteLine(kG2)
-                sw.WriteLine(gM1)
-                sw.WriteLine(gM2)
-                sw.WriteLine(kY1)
-                sw.WriteLine(kY2)
+                sw.WriteLine(googlePrev)
+                sw.WriteLine(googleTop)
+                sw.WriteLine(yahooPrev)
+                sw.WriteLine(yahooTop)
+                sw.WriteLine(bingPrev)
+                sw.WriteLine(bingTop)
             Next
             ' The writer must be closed before the tracker reloads the profile, or the reload can
             ' read an incomplete file.
