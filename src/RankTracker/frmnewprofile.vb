@@ -4,7 +4,7 @@ Public Class frmnewprofile
     ''' <summary>
     ''' Select local domain and language
     ''' </summary>
-    Dim extension As String
+    Dim googleAddress As String
     Dim language As String
 
 
@@ -16,7 +16,7 @@ Public Class frmnewprofile
 
         ' These defaults match the initial combo texts "Google.com" and "en", because
         ' SelectedIndexChanged only fires when the user picks an entry.
-        extension = "http://www.google.com"
+        googleAddress = "http://www.google.com"
         language = "lang_en"
 
     End Sub
@@ -77,7 +77,7 @@ Public Class frmnewprofile
             ' If the projects folder is missing, this throws and the generic message is shown.
             textWriter = New System.IO.StreamWriter(filepath)
             textWriter.WriteLine(WebsiteTextBox.Text)
-            textWriter.WriteLine(extension)
+            textWriter.WriteLine(googleAddress)
             textWriter.WriteLine(language)
             If DomainCheckBox.Checked = False Then
                 textWriter.WriteLine("False")
@@ -123,10 +123,10 @@ Public Class frmnewprofile
 
     End Sub
 
-    Private Sub KeyPress_Event(ByVal sender As System.Object, _
+    Private Sub LocaleComboBox_KeyPress(ByVal sender As System.Object, _
        ByVal e As System.Windows.Forms.KeyPressEventArgs) _
        Handles LocaleComboBox.KeyPress
-        ' Blocking typed keys keeps the text limited to list items, so the extension built below
+        ' Blocking typed keys keeps the text limited to list items, so the Google address built below
         ' always comes from a listed entry.
         e.Handled = True
         ' Handle no keypress event here.
@@ -135,10 +135,10 @@ Public Class frmnewprofile
     Private Sub LocaleComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LocaleComboBox.SelectedIndexChanged
         Dim text As String = LocaleComboBox.Text
         ' The chosen domain becomes the Google address that the check puts before "/search?q=".
-        extension = "http://www." + Trim(text).ToLower()
+        googleAddress = "http://www." + Trim(text).ToLower()
     End Sub
 
-    Private Sub KeyPress_Event2(ByVal sender As System.Object, _
+    Private Sub LanguageComboBox_KeyPress(ByVal sender As System.Object, _
   ByVal e As System.Windows.Forms.KeyPressEventArgs) _
   Handles LanguageComboBox.KeyPress
         ' Blocking typed keys keeps the text to listed codes, each of which has a branch below.

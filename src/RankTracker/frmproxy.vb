@@ -14,14 +14,14 @@ Public Class frmproxy
         If lastLine >= 0 Then
             For i As Integer = 0 To lastLine
                 proxy = ProxyTextBox.Lines(i).ToString
-                Dim proxyString As Integer = proxy.IndexOf(":")
+                Dim colonIndex As Integer = proxy.IndexOf(":")
 
-                If Not proxyString = -1 Then
+                If Not colonIndex = -1 Then
 
                     ' Split at the first colon, so "host:" adds an empty port and later colons
                     ' stay in the port. Both lists grow together, keeping them index-aligned.
-                    frmmain.proxyserver.Add(proxy.Substring(0, proxyString))
-                    frmmain.proxyport.Add(proxy.Substring(proxyString + 1, proxy.Length - proxyString - 1))
+                    frmmain.proxyserver.Add(proxy.Substring(0, colonIndex))
+                    frmmain.proxyport.Add(proxy.Substring(colonIndex + 1, proxy.Length - colonIndex - 1))
                     addedCount += 1
 
                 End If
