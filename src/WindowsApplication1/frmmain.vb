@@ -565,9 +565,9 @@ Public Class frmmain
         Dim yahooresults As New ArrayList
         Dim bingresults As New ArrayList
 
-        Dim resultcount As String
-        Dim resultcount2 As String
-        Dim resultcount3 As String
+        Dim googlesite As String
+        Dim yahoosite As String
+        Dim bingsite As String
         Dim currentkeyword As String
 
         Dim g As Integer
@@ -595,21 +595,21 @@ Public Class frmmain
         ' contains "/p?" or "dir.". So a result ending "page" becomes "page/", while one ending
         ' ".htm" is left alone.
         For i = 0 To googleresults.Count - 1
-            resultcount = googleresults.Item(i).ToString
-            If Microsoft.VisualBasic.Right(resultcount, 1) <> "/" And resultcount.IndexOf("/p?") = -1 And resultcount.IndexOf("dir.") = -1 And Microsoft.VisualBasic.Right(resultcount, 4) <> ".bmp" And Microsoft.VisualBasic.Right(resultcount, 5) <> ".html" And Microsoft.VisualBasic.Right(resultcount, 4) <> ".htm" And Microsoft.VisualBasic.Right(resultcount, 4) <> ".php" Then
-                resultcount = resultcount & "/"
+            googlesite = googleresults.Item(i).ToString
+            If Microsoft.VisualBasic.Right(googlesite, 1) <> "/" And googlesite.IndexOf("/p?") = -1 And googlesite.IndexOf("dir.") = -1 And Microsoft.VisualBasic.Right(googlesite, 4) <> ".bmp" And Microsoft.VisualBasic.Right(googlesite, 5) <> ".html" And Microsoft.VisualBasic.Right(googlesite, 4) <> ".htm" And Microsoft.VisualBasic.Right(googlesite, 4) <> ".php" Then
+                googlesite = googlesite & "/"
 
             End If
 
             ' An exact comparison uses case-sensitive string equality. A fuzzy one uses a
             ' substring search. The first match wins, so index 0 is reported as rank 1.
             If exactmatch = True Then
-                If resultcount = searchkeyword Then
+                If googlesite = searchkeyword Then
                     g = i + 1
                     Exit For
                 End If
             Else
-                If resultcount.IndexOf(searchkeyword) <> -1 Then
+                If googlesite.IndexOf(searchkeyword) <> -1 Then
                     g = i + 1
                     Exit For
                 End If
@@ -630,19 +630,19 @@ Public Class frmmain
 
 
         For i = 0 To yahooresults.Count - 1
-            resultcount2 = yahooresults.Item(i).ToString
-            If Microsoft.VisualBasic.Right(resultcount2, 1) <> "/" And resultcount2.IndexOf("/p?") = -1 And resultcount2.IndexOf("dir.") = -1 And Microsoft.VisualBasic.Right(resultcount2, 4) <> ".bmp" And Microsoft.VisualBasic.Right(resultcount2, 5) <> ".html" And Microsoft.VisualBasic.Right(resultcount2, 4) <> ".htm" And Microsoft.VisualBasic.Right(resultcount2, 4) <> ".php" Then
-                resultcount2 = resultcount2 & "/"
+            yahoosite = yahooresults.Item(i).ToString
+            If Microsoft.VisualBasic.Right(yahoosite, 1) <> "/" And yahoosite.IndexOf("/p?") = -1 And yahoosite.IndexOf("dir.") = -1 And Microsoft.VisualBasic.Right(yahoosite, 4) <> ".bmp" And Microsoft.VisualBasic.Right(yahoosite, 5) <> ".html" And Microsoft.VisualBasic.Right(yahoosite, 4) <> ".htm" And Microsoft.VisualBasic.Right(yahoosite, 4) <> ".php" Then
+                yahoosite = yahoosite & "/"
 
             End If
 
             If exactmatch = True Then
-                If resultcount2 = searchkeyword Then
+                If yahoosite = searchkeyword Then
                     y = i + 1
                     Exit For
                 End If
             Else
-                If resultcount2.IndexOf(searchkeyword) <> -1 Then
+                If yahoosite.IndexOf(searchkeyword) <> -1 Then
                     y = i + 1
                     Exit For
                 End If
@@ -657,19 +657,19 @@ Public Class frmmain
 
 
         For i = 0 To bingresults.Count - 1
-            resultcount3 = bingresults.Item(i).ToString
-            If Microsoft.VisualBasic.Right(resultcount3, 1) <> "/" And resultcount3.IndexOf("/p?") = -1 And resultcount3.IndexOf("dir.") = -1 And Microsoft.VisualBasic.Right(resultcount3, 4) <> ".bmp" And Microsoft.VisualBasic.Right(resultcount3, 5) <> ".html" And Microsoft.VisualBasic.Right(resultcount3, 4) <> ".htm" And Microsoft.VisualBasic.Right(resultcount3, 4) <> ".php" Then
-                resultcount3 = resultcount3 & "/"
+            bingsite = bingresults.Item(i).ToString
+            If Microsoft.VisualBasic.Right(bingsite, 1) <> "/" And bingsite.IndexOf("/p?") = -1 And bingsite.IndexOf("dir.") = -1 And Microsoft.VisualBasic.Right(bingsite, 4) <> ".bmp" And Microsoft.VisualBasic.Right(bingsite, 5) <> ".html" And Microsoft.VisualBasic.Right(bingsite, 4) <> ".htm" And Microsoft.VisualBasic.Right(bingsite, 4) <> ".php" Then
+                bingsite = bingsite & "/"
 
             End If
 
             If exactmatch = True Then
-                If resultcount3 = searchkeyword Then
+                If bingsite = searchkeyword Then
                     b = i + 1
                     Exit For
                 End If
             Else
-                If resultcount3.IndexOf(searchkeyword) <> -1 Then
+                If bingsite.IndexOf(searchkeyword) <> -1 Then
                     b = i + 1
                     Exit For
                 End If
